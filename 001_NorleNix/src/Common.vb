@@ -16,6 +16,7 @@ Public Class Common
         USB  '2
         TCP_IP  '3
         Cloud   '4
+        NoCom = None : Com_COM = COM : Com_USB = USB : Com_IP = TCP_IP : Com_CLOUD = Cloud
     End Enum
 
     ''' <summary>

@@ -1,0 +1,3 @@
+Public Module ModDefine
+    Public isLoadPicture As Boolean
+End Module

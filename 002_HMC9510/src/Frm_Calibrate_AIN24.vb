@@ -1,0 +1,21 @@
+''' <summary>
+''' AIN24 module: while this page is fr and register 25 reads 2596 or 10788, case 2 reads the 27
+''' values (0..26), the 31 coefficients (10000..10030) and 10 more (AIN24_15_19_Addr). Edited
+''' coefficients go back via case 11 in one request spanning 10000 to the last of those.
+''' </summary>
+Public Class Frm_Calibrate_AIN24
+    Private Sub Frm_Calibrate_AIN24_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        BtnWrite.Text = Lang("写入", "寫入", "Write")
+        Timer1.Start()
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Dim n As Integer = ShowValues(DataGridView1, 0, "AIN24_RValue", AIN24_RValue)
+        n = ShowValues(DataGridView1, n, "AIN24_RXishu", AIN24_RXishu, 10000)
+        ShowValues(DataGridView1, n, "AIN24_15_19", AIN24_15_19, AIN24_15_19_Addr)
+    End Sub
+
+    Private Sub BtnWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnWrite.Click
+        WriteJZ(DataGridView1, ModAddr, 10000, AIN24_15_19_Addr - 10000 + 10)
+    End Sub
+End Class

@@ -1,0 +1,32 @@
+''' <summary>
+''' The 57 calibration words at CompanyJZAddr: case 10 reads them into JZSJData while the page is
+''' open and sets the radio buttons from word 0 (1 = user, 0 = internal); case 11 writes.
+''' </summary>
+Public Class Frm_Calibrate_VoltCurrent
+    Private Sub Frm_Calibrate_VoltCurrent_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        RadioButton1.Text = Lang("用户修改选择", "用戶修改選擇", "User")
+        RadioButton2.Text = Lang("内部修改选择", "內部修改選擇", "Internal")
+        BtnWrite.Text = Lang("写入", "寫入", "Write")
+        ComCmd.ReadJZData = True
+        Timer1.Start()
+    End Sub
+
+    Private Sub Frm_Calibrate_VoltCurrent_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ComCmd.ReadJZData = False
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        ShowValues(DataGridView1, 0, "JZSJData", JZSJData, CompanyJZAddr)
+    End Sub
+
+    ' A choice made by the user is kept against the value read back until it has been written.
+    Private Sub RadioButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton1.Click, RadioButton2.Click
+        ControlTypeFlag = True
+    End Sub
+
+    Private Sub BtnWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnWrite.Click
+        WriteJZ(DataGridView1, ModAddr, CompanyJZAddr, 57)
+        If RadioButton1.Checked Then JZDataBuf(0) = 1
+        If RadioButton2.Checked Then JZDataBuf(0) = 0
+    End Sub
+End Class

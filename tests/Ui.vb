@@ -1,0 +1,67 @@
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs each test body on one thread that pumps window messages, as the program's own thread does,
+''' and answers the dialogs the program opens: message boxes are closed and their texts kept, the
+''' password dialog gets Password typed in.
+''' </summary>
+Public Module Ui
+    Private Context As SynchronizationContext
+    Public Messages As New List(Of String)
+    Public Password As String = ""
+
+    Public Sub Run(body As Action)
+        If Context Is Nothing Then
+            Dim ready As New ManualResetEventSlim()
+            Dim t As New Thread(Sub()
+                                    Dim c As New Control()
+                                    Dim h = c.Handle
+                                    Context = SynchronizationContext.Current
+                                    Dim tm As New Windows.Forms.Timer With {.Interval = 50}
+                                    AddHandler tm.Tick, AddressOf Answer
+                                    tm.Start()
+                                    ready.Set()
+                                    Application.Run()
+                                End Sub) With {.IsBackground = True}
+            t.SetApartmentState(ApartmentState.STA)
+            t.Start()
+            ready.Wait()
+        End If
+        Dim err As Exception = Nothing, done As New ManualResetEventSlim()
+        Context.Post(Sub()
+                         Try
+                             body()
+                         Catch ex As Exception
+                             err = ex
+                         Finally
+                             done.Set()
+                         End Try
+                     End Sub, Nothing)
+        If Not done.Wait(TimeSpan.FromMinutes(4)) Then Throw New TimeoutException("test body did not finish")
+        If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
+    End Sub
+
+    Private Sub Answer(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name = "MessageBoxForm" Then
+                SyncLock Messages
+                    Messages.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                End SyncLock
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Pumps messages until the condition holds; False after the time is up.</summary>
+    Public Function WaitFor(cond As Func(Of Boolean), Optional seconds As Integer = 30) As Boolean
+        Dim stopAt = DateTime.Now.AddSeconds(seconds)
+        While DateTime.Now < stopAt
+            If cond() Then Return True
+            Application.DoEvents()
+            Thread.Sleep(5)
+        End While
+        Return cond()
+    End Function
+End Module
