@@ -183,6 +183,7 @@ Public Class FrmMain
         ' Pages set their texts when they load, so the open page is closed and reopens in the new language.
         If fr IsNot Me Then fr.Close()
         InitValue(1) = sender.Tag
+        AlarmName(False)
         NorleNix.Common.Language = InitValue(1)
         changeLanguage(Cultures(InitValue(1)), Me)
         SaveConfig()
