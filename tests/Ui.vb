@@ -30,17 +30,31 @@ Public Module Ui
             ready.Wait()
         End If
         Dim err As Exception = Nothing, done As New ManualResetEventSlim()
-        Context.Post(Sub()
-                         Try
-                             body()
-                         Catch ex As Exception
-                             err = ex
-                         Finally
-                             done.Set()
-                         End Try
-                     End Sub, Nothing)
+        Context.Post(Sub() AtTop(Sub()
+                                     Try
+                                         body()
+                                     Catch ex As Exception
+                                         err = ex
+                                     Finally
+                                         done.Set()
+                                     End Try
+                                 End Sub), Nothing)
         If Not done.Wait(TimeSpan.FromMinutes(4)) Then Throw New TimeoutException("test body did not finish")
         If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
+    End Sub
+
+    ''' <summary>
+    ''' Runs work once the thread is not inside a step of the program's cycle: a step pumps messages
+    ''' while it waits, and a body that waited in there would hold the cycle up (TmrMain skips ticks).
+    ''' </summary>
+    Private Sub AtTop(work As Action)
+        If Not New Diagnostics.StackTrace().GetFrames().Any(Function(s) s.GetMethod()?.Name = "TmrMain_Tick") Then work() : Return
+        Dim t As New Windows.Forms.Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               t.Dispose()
+                               AtTop(work)
+                           End Sub
+        t.Start()
     End Sub
 
     Private Sub Answer(sender As Object, e As EventArgs)
@@ -50,6 +64,9 @@ Public Module Ui
                     Messages.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
                 End SyncLock
                 f.Close()
+            ElseIf f.GetType().Name = "InPW" AndAlso f.Visible Then
+                f.Controls.OfType(Of TextBox)().Single().Text = Password
+                CType(f.AcceptButton, Button).PerformClick()
             End If
         Next
     End Sub

@@ -37,23 +37,30 @@ Public Class FrmMain
         ShowLanguage()
         Works()
         fr = Me
-        If Not My.Settings.CloudSet Then QueryRegistry(False)
-        ' Link argument: "CloudStartiGMP6:<device id>" or "CloudStartiGMP6:<IPv4 address>".
+        ' Under Mono, saving CloudSet alone writes the settings never assigned as empty values.
+        If Not My.Settings.CloudSet Then SaveConfig() : QueryRegistry(False)
         For Each a As String In My.Application.CommandLineArgs
-            If a.StartsWith("CloudStartiGMP6:", StringComparison.OrdinalIgnoreCase) Then
-                Dim id As String = a.Substring(16).Trim("/"c)
-                If Net.IPAddress.TryParse(id, Nothing) AndAlso id.Split("."c).Length = 4 Then
-                    CmbPort.Text = "TCP/IP/ID"
-                    NorleNix.Common.MainIP = id
-                Else
-                    CmbPort.Text = "Cloud"
-                    NorleNix.Mod_HTTP.YunMaoID = id
-                    NorleNix.Common.TCPCloudClient = New NorleNix.TCPClient()
-                    NorleNix.Common.TCPCloudClient.Connect(id)
-                End If
-                BtnConnect_Click(Nothing, Nothing)
-            End If
+            OpenLink(a)
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Link argument: "CloudStartiGMP6:" and a device ID selects Cloud, and an IPv4 address selects
+    ''' TCP/IP/ID; then connects. Other arguments are ignored.
+    ''' </summary>
+    Friend Sub OpenLink(ByVal a As String)
+        If Not a.StartsWith("CloudStartiGMP6:", StringComparison.OrdinalIgnoreCase) Then Exit Sub
+        Dim id As String = a.Substring(16).Trim("/"c)
+        If Net.IPAddress.TryParse(id, Nothing) AndAlso id.Split("."c).Length = 4 Then
+            CmbPort.Text = "TCP/IP/ID"
+            NorleNix.Common.MainIP = id
+        Else
+            CmbPort.Text = "Cloud"
+            NorleNix.Mod_HTTP.YunMaoID = id
+            NorleNix.Common.TCPCloudClient = New NorleNix.TCPClient()
+            NorleNix.Common.TCPCloudClient.Connect(id)
+        End If
+        BtnConnect_Click(Nothing, Nothing)
     End Sub
 
     ''' <summary>

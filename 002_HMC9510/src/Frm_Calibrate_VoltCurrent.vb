@@ -24,9 +24,9 @@ Public Class Frm_Calibrate_VoltCurrent
         ControlTypeFlag = True
     End Sub
 
+    ' Word 0 goes only when the user has chosen a radio button since the last write.
     Private Sub BtnWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnWrite.Click
         WriteJZ(DataGridView1, ModAddr, CompanyJZAddr, 57)
-        If RadioButton1.Checked Then JZDataBuf(0) = 1
-        If RadioButton2.Checked Then JZDataBuf(0) = 0
+        If ControlTypeFlag Then JZDataBuf(0) = IIf(RadioButton1.Checked, 1, 0)
     End Sub
 End Class

@@ -1,0 +1,124 @@
+Imports HMC9510
+
+''' <summary>
+''' Jobs 4-6: Read configuration, the Generator current page, Write with the password, Cancel.
+''' </summary>
+Public Class ConfigTests
+    <Fact>
+    Public Sub ReadFillsTheTableShowsTheModuleAndTheMainsGroup()
+        Ui.Run(Sub()
+                   Dim f = Prog.Start("TCP/IP")
+                   Standin.Dev.Holding(1400) = 300 : Standin.Dev.Holding(1401) = 250 : Standin.Dev.Holding(2500) = 0
+                   Prog.Read()
+                   Assert.Equal(New UShort() {300, 250}, {IndataConfig(125), IndataConfig(126)})
+                   Assert.True(f.ToolStripLabel4.Visible)
+                   Assert.Equal("当前模块：", f.ToolStripLabel4.Text)
+                   Assert.Equal("HMC9510", f.ToolStripTextBox4.Text)
+                   Assert.Null(f.TreeView1.Nodes(0).Nodes("市电设置"))
+                   Standin.Dev.Holding(2500) = 43
+                   Prog.Read()
+                   Assert.Equal("市电设置", f.TreeView1.Nodes(0).Nodes(0).Name)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PageEditWrittenWithThePasswordReachesTheDeviceAndSurvivesARead()
+        Ui.Run(Sub()
+                   Prog.Start("TCP/IP")
+                   Prog.Page("发电电流")
+                   Dim p = HMC9510.My.MyProject.Forms.Frm_GensCurrent
+                   Prog.Read()
+                   Assert.Equal("500/5", p.Label17.Text)
+                   Assert.Equal(500D, p.NumericUpDown2.Value)
+                   p.NumericUpDown2.Value = 600
+                   OperatePower = 0 : Ui.Password = "1111"
+                   Assert.Equal({"1401=600"}, Prog.Writes(Sub() Prog.Write(Info(info_Text.模块配置写入完成))))
+                   p.NumericUpDown2.Value = 700
+                   Prog.Read()
+                   Assert.Equal(600D, p.NumericUpDown2.Value)
+               End Sub)
+    End Sub
+
+    ' Technician2's password is for the calibration only.
+    <Fact>
+    Public Sub WrongPasswordWritesNothing()
+        Ui.Run(Sub()
+                   Prog.Start("TCP/IP")
+                   IndataConfig(126) = 700
+                   For Each pw In {"0000", "2222"}
+                       OperatePower = 0 : Ui.Password = pw
+                       Assert.Empty(Prog.Writes(Sub() Prog.Write(Info(info_Text.密码错误或无权操作))))
+                   Next
+                   Assert.Equal(500US, Standin.Dev.Holding(1401))
+               End Sub)
+    End Sub
+
+    ' Cancel is clicked as soon as the device holds the first word; the write in flight then may
+    ' still go, the last one not.
+    <Fact>
+    Public Sub CancelStopsARunningWrite()
+        Ui.Run(Sub()
+                   Dim f = Prog.Start("USB")
+                   Prog.Read()
+                   IndataConfig(126) = 600 : IndataConfig(129) += 1 : IndataConfig(960) += 1
+                   Dim t As New Timer With {.Interval = 1}
+                   AddHandler t.Tick, Sub()
+                                          If Standin.Dev.Holding(1401) <> 600 Then Exit Sub
+                                          t.Stop()
+                                          f.TLSBtnCancel.PerformClick()
+                                      End Sub
+                   t.Start()
+                   OperatePower = 0 : Ui.Password = "1111"
+                   Prog.Write(Info(info_Text.写入数据失败))
+                   t.Dispose()
+                   Assert.Equal(600US, Standin.Dev.Holding(1401))
+                   Assert.Equal(0US, Standin.Dev.Holding(1427))
+                   Assert.False(f.TLSBtnCancel.Visible)
+               End Sub)
+    End Sub
+End Class
+
+''' <summary>
+''' Steps the tests take as a user does: connect, open a page from the tree, Read, Write.
+''' </summary>
+Public Module Prog
+    ''' <summary>Connected on the port, in Simplified Chinese, no page open, the device as its image.</summary>
+    Public Function Start(port As String) As FrmMain
+        Dim f = HMC9510.My.MyProject.Forms.FrmMain
+        Assert.True(Standin.Connect(port))
+        If InitValue(1) <> "0" Then f.MnuLangC.PerformClick()
+        If fr IsNot f Then fr.Close()
+        Standin.Reset()
+        Return f
+    End Function
+
+    Public Sub Page(name As String)
+        Dim t = HMC9510.My.MyProject.Forms.FrmMain.TreeView1
+        t.SelectedNode = Nothing
+        t.SelectedNode = t.Nodes(0).Nodes(name)
+    End Sub
+
+    Public Sub Read()
+        Ui.Messages.Clear()
+        HMC9510.My.MyProject.Forms.FrmMain.MnuRead.PerformClick()
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Contains(Info(info_Text.读取配置完成)) And Not ComCmd.RConfig, 120))
+    End Sub
+
+    Public Sub Write(message As String)
+        Ui.Messages.Clear()
+        HMC9510.My.MyProject.Forms.FrmMain.MnuWrite.PerformClick()
+        Assert.True(Ui.WaitFor(Function() Ui.Messages.Contains(message) And Not ComCmd.WConfig, 120))
+    End Sub
+
+    ''' <summary>The single-register writes ("register=value") the stand-in logs while body runs.</summary>
+    Public Function Writes(body As System.Action) As String()
+        Dim old = Console.Out, log As New IO.StringWriter()
+        Console.SetOut(IO.TextWriter.Synchronized(log))
+        Try
+            body()
+        Finally
+            Console.SetOut(old)
+        End Try
+        Return log.ToString().Split(ChrW(10)).Where(Function(l) l.Contains(" fn6 ")).Select(Function(l) l.Substring(l.IndexOf(" fn6 ") + 5).Trim()).ToArray()
+    End Function
+End Module

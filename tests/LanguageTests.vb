@@ -1,0 +1,66 @@
+Imports HMC9510
+
+Public Class LanguageTests
+    ''' <summary>English from FrmMain's language menu: saved, and a page opened afterwards and the messages are English.</summary>
+    <Fact>
+    Public Sub LanguageMenuReachesPagesAndMessages()
+        Ui.Run(Sub()
+                   Dim f = HMC9510.My.MyProject.Forms.FrmMain
+                   If Not f.Visible Then f.Show()
+                   Try
+                       f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes("发电电流")
+                       f.MnuLangE.PerformClick()
+                       Assert.Equal(NorleNix.Common._Language.英文, NorleNix.Common.Language)
+                       HMC9510.My.MySettings.Default.Reload()
+                       Assert.Equal("1", HMC9510.My.MySettings.Default.Languange)
+                       f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes("发电电流")
+                       Dim p = HMC9510.My.MyProject.Forms.Frm_GensCurrent
+                       Assert.Same(p, fr)
+                       Assert.Equal("Generator Current", p.GroupBox4.Text)
+                       Assert.Equal("Over Current", p.Label3.Text)
+                       Assert.Equal("Read configuration finished!", Info(ParaSet.info_Text.读取配置完成))
+                   Finally
+                       f.MnuLangC.PerformClick()
+                   End Try
+               End Sub)
+    End Sub
+
+    ''' <summary>Each other model's PrintConfig writes its list for the configuration and shows the preview.</summary>
+    <Fact>
+    Public Sub PrintConfigWritesListAndShowsPreview()
+        Ui.Run(Sub()
+                   Dim f = HMC9510.My.MyProject.Forms.FrmMain
+                   If Not f.Visible Then f.Show()
+                   Dim list = Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm"
+                   Dim shown As Integer = 0
+                   Dim t As New Timer With {.Interval = 200}
+                   AddHandler t.Tick, Sub()
+                                          For Each d In Application.OpenForms.OfType(Of PrintPreviewDialog).Where(Function(x) x.Visible).ToList()
+                                              shown += 1 : d.Close()
+                                          Next
+                                      End Sub
+                   t.Start()
+                   ' Mono's preview draws pages only for a printer that CUPS names: the printer stand-in.
+                   Dim printer = ControllerStandIn.Printer.StartPrinter(18631)
+                   Environment.SetEnvironmentVariable("CUPS_SERVER", "127.0.0.1:18631")
+                   Dim kept = IndataConfig(86), lang = InitValue(1)
+                   IndataConfig(86) = 3
+                   InitValue(1) = 1
+                   Ui.Messages.Clear()
+                   Try
+                       For Each p As System.Action In New System.Action() {AddressOf HGM91XX.PrintConfig, AddressOf HGM93XXMPU.PrintConfig, AddressOf HGM9580.PrintConfig}
+                           IO.File.Delete(list)
+                           p()
+                           Assert.Contains("1P2W", IO.File.ReadAllText(list))
+                       Next
+                   Finally
+                       t.Stop()
+                       printer.Dispose()
+                       IndataConfig(86) = kept
+                       InitValue(1) = lang
+                   End Try
+                   Assert.Empty(Ui.Messages)
+                   Assert.Equal(3, shown)
+               End Sub)
+    End Sub
+End Class
