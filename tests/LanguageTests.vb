@@ -40,9 +40,6 @@ Public Class LanguageTests
                                           Next
                                       End Sub
                    t.Start()
-                   ' Mono's preview draws pages only for a printer that CUPS names: the printer stand-in.
-                   Dim printer = ControllerStandIn.Printer.StartPrinter(18631)
-                   Environment.SetEnvironmentVariable("CUPS_SERVER", "127.0.0.1:18631")
                    Dim kept = IndataConfig(86), lang = InitValue(1)
                    IndataConfig(86) = 3
                    InitValue(1) = 1
@@ -55,7 +52,6 @@ Public Class LanguageTests
                        Next
                    Finally
                        t.Stop()
-                       printer.Dispose()
                        IndataConfig(86) = kept
                        InitValue(1) = lang
                    End Try

@@ -28,6 +28,7 @@ Public Module Standin
 
     ''' <summary>The image again, as the stand-in starts with it.</summary>
     Public Sub Reset()
+        Start()
         Array.Clear(Dev.Holding, 0, Dev.Holding.Length)
         Array.Clear(Dev.Coils, 0, Dev.Coils.Length)
         Dev.Flash.Clear()

@@ -2169,9 +2169,9 @@ L3:     If ReadWriteZiKu = False Then
         '只要验证账号密码的时候，就可以查询到
         WriteData(0) = 254
         WriteData(1) = QXLX
+        If NorleNix.Common.TCPCloudClient Is Nothing Then Return False
         NorleNix.Common.TCPCloudClient.WriteAsyncData(WriteData)
         Dim TempTime As Long = Now.Ticks
-        If NorleNix.Common.TCPCloudClient Is Nothing Then Return False
         ' If ReadData is still Nothing right after sending, False is returned without waiting.
         If NorleNix.Common.TCPCloudClient.ReadData Is Nothing Then Return False
         While True

@@ -139,6 +139,8 @@ Public Class FrmMain
                 Application.DoEvents()
             Loop
             ReadMoudleInfo()
+            ' The cycle starts again at case 1, which reads the new link's fonts and module config.
+            WorkNum = 0
         End If
         SaveConfig()
     End Sub

@@ -407,7 +407,7 @@ Public Class HGM91XX
     '数字量输出口定义
     Public Overrides ReadOnly Property Output_E() As String()
         Get
-            If (InitValue(0).EndsWith("20")) Then
+            If (_ConName.EndsWith("20")) Then
                 _Output_E(31) = "031 Close Mains Output"
                 _Output_E(46) = "046 Mains Ok"
                 _Output_E(125) = "125 Mains Inactive"
@@ -418,7 +418,7 @@ Public Class HGM91XX
                 _Output_E(130) = "130 Phase Sequence Wrong"
                 _Output_E(131) = "131 Mains Loss of Phase"
                 _Output_E(235) = "235 Mains load"
-            ElseIf (InitValue(0).EndsWith("10")) Then
+            ElseIf (_ConName.EndsWith("10")) Then
                 _Output_E(31) = "031 Reserved"
                 _Output_E(46) = "046 Reserved"
                 _Output_E(125) = "125 Reserved"

@@ -1037,25 +1037,25 @@ Partial Public Class HGM93XXMPU
             sd(i) = ""
             '维护二有效
             i = i + 1
-            sd(i) = GetName(1300) + " = " + EnableLanguage(IndataConfig(1280))
+            sd(i) = GetName(1300) + " = " + EnableLanguage(IndataConfig(1300))
             ' 维护二
             i = i + 1
-            sd(i) = GetName(1301) + " = " + CStr(IndataConfig(1281))
+            sd(i) = GetName(1301) + " = " + CStr(IndataConfig(1301))
             ' 维护二计时器有效
             i = i + 1
-            sd(i) = GetName(1303) + " = " + CStr(IndataConfig(1283))
+            sd(i) = GetName(1303) + " = " + CStr(IndataConfig(1303))
             '维护二计时器数值
             i = i + 1
-            sd(i) = GetName(1304) + " = " + CH_EN_TW(IndataConfig(1284), ParaSet.Action_WH_C, ParaSet.Action_WH_E, ParaSet.Action_WH_TW)
+            sd(i) = GetName(1304) + " = " + CH_EN_TW(IndataConfig(1304), ParaSet.Action_WH_C, ParaSet.Action_WH_E, ParaSet.Action_WH_TW)
             '维护二预先报警有效
             i = i + 1
-            sd(i) = GetName(1305) + " = " + CStr(IndataConfig(1285))
+            sd(i) = GetName(1305) + " = " + CStr(IndataConfig(1305))
             '维护二报警有效
             i = i + 1
-            sd(i) = GetName(1306) + " = " + CH_EN_TW(IndataConfig(1286), ParaSet.Action_WH_C, ParaSet.Action_WH_E, ParaSet.Action_WH_TW)
+            sd(i) = GetName(1306) + " = " + CH_EN_TW(IndataConfig(1306), ParaSet.Action_WH_C, ParaSet.Action_WH_E, ParaSet.Action_WH_TW)
             '维护2复位有效
             i = i + 1
-            sd(i) = GetName(1308) + " = " + EnableLanguage(IndataConfig(1288))
+            sd(i) = GetName(1308) + " = " + EnableLanguage(IndataConfig(1308))
 
 
             '------------维护设置3-------------
@@ -1063,25 +1063,25 @@ Partial Public Class HGM93XXMPU
             sd(i) = ""
             '维护三有效
             i = i + 1
-            sd(i) = GetName(1320) + " = " + EnableLanguage(IndataConfig(1280))
+            sd(i) = GetName(1320) + " = " + EnableLanguage(IndataConfig(1320))
             ' 维护三
             i = i + 1
-            sd(i) = GetName(1321) + " = " + CStr(IndataConfig(1281))
+            sd(i) = GetName(1321) + " = " + CStr(IndataConfig(1321))
             ' 维护三计时器有效
             i = i + 1
-            sd(i) = GetName(1323) + " = " + CStr(IndataConfig(1283))
+            sd(i) = GetName(1323) + " = " + CStr(IndataConfig(1323))
             '维护三计时器数值
             i = i + 1
-            sd(i) = GetName(1324) + " = " + CH_EN_TW(IndataConfig(1284), ParaSet.Action_WH_C, ParaSet.Action_WH_E, ParaSet.Action_WH_TW)
+            sd(i) = GetName(1324) + " = " + CH_EN_TW(IndataConfig(1324), ParaSet.Action_WH_C, ParaSet.Action_WH_E, ParaSet.Action_WH_TW)
             '维护三预先报警有效
             i = i + 1
-            sd(i) = GetName(1325) + " = " + CStr(IndataConfig(1285))
+            sd(i) = GetName(1325) + " = " + CStr(IndataConfig(1325))
             '维护三报警有效
             i = i + 1
-            sd(i) = GetName(1326) + " = " + CH_EN_TW(IndataConfig(1286), ParaSet.Action_WH_C, ParaSet.Action_WH_E, ParaSet.Action_WH_TW)
+            sd(i) = GetName(1326) + " = " + CH_EN_TW(IndataConfig(1326), ParaSet.Action_WH_C, ParaSet.Action_WH_E, ParaSet.Action_WH_TW)
             '维护3复位有效
             i = i + 1
-            sd(i) = GetName(1328) + " = " + EnableLanguage(IndataConfig(1288))
+            sd(i) = GetName(1328) + " = " + EnableLanguage(IndataConfig(1328))
 
             ' Reuses i as the read index, so every line must already be stored in sd by this
             ' point. Print adds no line break of its own, so each line gets vbCrLf appended. Only
