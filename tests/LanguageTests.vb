@@ -34,9 +34,17 @@ Public Class LanguageTests
                    Dim list = Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm"
                    Dim shown As Integer = 0
                    Dim t As New Timer With {.Interval = 200}
+                   ' A preview is closed once it has drawn its pages (EndPrint), as a user closes it; at the
+                   ' latest after 2 s.
+                   Dim ticks As New Dictionary(Of Object, Integer)
                    AddHandler t.Tick, Sub()
                                           For Each d In Application.OpenForms.OfType(Of PrintPreviewDialog).Where(Function(x) x.Visible).ToList()
-                                              shown += 1 : d.Close()
+                                              If Not ticks.ContainsKey(d.Document) Then
+                                                  ticks(d.Document) = 0
+                                                  AddHandler d.Document.EndPrint, Sub(o, e) ticks(o) = 10
+                                              End If
+                                              ticks(d.Document) += 1
+                                              If ticks(d.Document) > 10 Then shown += 1 : d.Close()
                                           Next
                                       End Sub
                    t.Start()

@@ -125,7 +125,9 @@ Public Class FrmMain
         Finally
             Busy = False
         End Try
-        If reading And Not ComCmd.RConfig Then Mains_display_on1()
+        ' Mono disables the open forms while a dialog shows, and a page reloads on EnabledChanged
+        ' while ReadWriteFlag is True; once the read is over, that would undo the user's edits.
+        If reading And Not ComCmd.RConfig Then Mains_display_on1() : ReadWriteFlag = False
     End Sub
 
     Private Sub BtnConnect_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnConnect.Click
