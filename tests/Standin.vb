@@ -20,6 +20,7 @@ Public Module Standin
         StartUsb(Dev, 15020)
         StartCloud(Dev, 18080, "10001")
         StartPerm(18081, "10001", Grants)
+        Process.Start("pkill", "-f hmc9510-test-dev").WaitForExit()
         Socat = Process.Start("socat", "pty,raw,echo=0,link=" & SerialPath & " pty,raw,echo=0,link=/tmp/hmc9510-test-dev")
         Threading.Thread.Sleep(500)
         StartSerial(Dev, "/tmp/hmc9510-test-dev")

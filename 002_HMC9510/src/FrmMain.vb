@@ -21,7 +21,7 @@ Public Class FrmMain
         {"AIN8监视", "AIN8 Monitor", "AIN8監視"}}
     Private ReadOnly Cultures() As String = {"zh-CN", "en", "zh-TW"}
     Private ReadOnly Links() As String = {"USB", "TCP/IP", "TCP/IP/ID", "Cloud"}
-    Private Busy As Boolean
+    Private Busy, ConnectAsked As Boolean
 
     Private Function T(ByVal ParamArray s() As String) As String
         Return s(InitValue(1))
@@ -128,9 +128,14 @@ Public Class FrmMain
         ' Mono disables the open forms while a dialog shows, and a page reloads on EnabledChanged
         ' while ReadWriteFlag is True; once the read is over, that would undo the user's edits.
         If reading And Not ComCmd.RConfig Then Mains_display_on1() : ReadWriteFlag = False
+        If ConnectAsked Then BtnConnect_Click(Nothing, Nothing)
     End Sub
 
     Private Sub BtnConnect_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnConnect.Click
+        ' Pressed while a step waits for its reply: the step ends first, then the tick connects.
+        ConnectAsked = Busy
+        If Busy Then Exit Sub
+        Busy = True
         InitValue(2) = CmbPort.Text
         NorleNix.Common.Com_Err = False
         ' A serial name reaches OpenCom's serial branch only while ComStyle is not NoCom.
@@ -145,6 +150,7 @@ Public Class FrmMain
             WorkNum = 0
         End If
         SaveConfig()
+        Busy = False
     End Sub
 
     ''' <summary>
