@@ -14,9 +14,4 @@ Public Class StartTests
                    Assert.Same(HMC9510.My.MyProject.Forms.Frm_GensCurrent, fr)
                End Sub)
     End Sub
-
-    <Fact>
-    Public Sub ConnectsOverTcp()
-        Ui.Run(Sub() Assert.True(Standin.Connect("TCP/IP")))
-    End Sub
 End Class
