@@ -23,10 +23,6 @@ Public Class FrmMain
     Private ReadOnly Links() As String = {"USB", "TCP/IP", "TCP/IP/ID", "Cloud"}
     Private Busy, ConnectAsked As Boolean
 
-    Private Function T(ByVal ParamArray s() As String) As String
-        Return s(InitValue(1))
-    End Function
-
     Private Sub FrmMain_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         ReadInitValue()
         NorleNix.Common.Language = InitValue(1)
@@ -67,15 +63,15 @@ Public Class FrmMain
     ''' Texts of this form and the tree in the language of InitValue(1).
     ''' </summary>
     Private Sub ShowLanguage()
-        MnuConfig.Text = T("配置", "Configuration", "配置")
-        MnuRead.Text = T("读取配置", "Read Configuration", "讀取配置")
-        MnuWrite.Text = T("写入配置", "Write Configuration", "寫入配置")
-        MnuWritePicture.Text = T("写入图片", "Write Picture", "寫入圖片")
-        MnuLanguage.Text = T("语言", "Language", "語言")
-        LblPort.Text = T("端口", "Port", "端口")
-        BtnConnect.Text = T("连接", "Connect", "連接")
-        LblCoil.Text = T("遥控线圈", "Coil", "遙控線圈")
-        BtnRemote.Text = T("发送", "Send", "發送")
+        MnuConfig.Text = Lang("配置", "配置", "Configuration")
+        MnuRead.Text = Lang("读取配置", "讀取配置", "Read Configuration")
+        MnuWrite.Text = Lang("写入配置", "寫入配置", "Write Configuration")
+        MnuWritePicture.Text = Lang("写入图片", "寫入圖片", "Write Picture")
+        MnuLanguage.Text = Lang("语言", "語言", "Language")
+        LblPort.Text = Lang("端口", "端口", "Port")
+        BtnConnect.Text = Lang("连接", "連接", "Connect")
+        LblCoil.Text = Lang("遥控线圈", "遙控線圈", "Coil")
+        BtnRemote.Text = Lang("发送", "發送", "Send")
         TreeView1.Nodes.Clear()
         Dim root As TreeNode = TreeView1.Nodes.Add(InitValue(0), InitValue(0))
         For i As Integer = 0 To Pages.GetLength(0) - 1

@@ -4,8 +4,10 @@
 ''' 9530/9540.
 ''' </summary>
 Public Class Frm_AIN8_Minitor
+    Inherits ValuePage
+
     Private Sub Frm_AIN8_Minitor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Timer1.Start()
+        BtnWrite.Visible = False
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick

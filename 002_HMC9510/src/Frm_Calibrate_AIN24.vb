@@ -4,10 +4,7 @@
 ''' coefficients go back via case 11 in one request spanning 10000 to the last of those.
 ''' </summary>
 Public Class Frm_Calibrate_AIN24
-    Private Sub Frm_Calibrate_AIN24_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        BtnWrite.Text = Lang("写入", "寫入", "Write")
-        Timer1.Start()
-    End Sub
+    Inherits ValuePage
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim n As Integer = ShowValues(DataGridView1, 0, "AIN24_RValue", AIN24_RValue)

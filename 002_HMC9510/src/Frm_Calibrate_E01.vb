@@ -3,10 +3,7 @@
 ''' (addr_Monitor_E01) and the 6 coefficients (Addr_JZE01); edited coefficients go back via case 11.
 ''' </summary>
 Public Class Frm_Calibrate_E01
-    Private Sub Frm_Calibrate_E01_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        BtnWrite.Text = Lang("写入", "寫入", "Write")
-        Timer1.Start()
-    End Sub
+    Inherits ValuePage
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ShowValues(DataGridView1, ShowValues(DataGridView1, 0, "E01_RValue", E01_RValue), "E01_RXishu", E01_RXishu, Addr_JZE01)

@@ -23,7 +23,7 @@ Public Class InPW
     End Sub
 
     Private Sub InPW_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.VisibleChanged
-        Text = New String() {"请输入密码", "Password", "請輸入密碼"}(InitValue(1))
+        Text = Lang("请输入密码", "請輸入密碼", "Password")
         TxtPW.Clear()
     End Sub
 

@@ -7,7 +7,7 @@ Module ValueList
     ''' <summary>
     ''' InitValue(1) "0" gives the Simplified text, "2" the Traditional one, anything else English.
     ''' </summary>
-    Public Function Lang(ByVal c As String, ByVal tw As String, ByVal e As String) As String
+    Public Function Lang(Of T)(ByVal c As T, ByVal tw As T, ByVal e As T) As T
         If InitValue(1) = "0" Then Return c
         If InitValue(1) = "2" Then Return tw
         Return e

@@ -10,7 +10,7 @@ Module PLC_Define
     ''' </summary>
     Public Sub AlarmName(ByVal Flag As Boolean)
         ReDim GetActionName(855)
-        Dim r As String = Lang({"保留"}, {"保留"}, {"Reserved"})(0)
+        Dim r As String = Lang("保留", "保留", "Reserved")
         For i As Integer = 0 To 855
             GetActionName(i) = r
         Next
@@ -26,15 +26,4 @@ Module PLC_Define
         If s Is Nothing OrElse GetActionName Is Nothing Then Exit Sub
         s.CopyTo(GetActionName, &H10)
     End Sub
-
-    Private Function Lang(ByVal C() As String, ByVal TW() As String, ByVal E() As String) As String()
-        Select Case InitValue(1)
-            Case 0
-                Return C
-            Case 2
-                Return TW
-            Case Else
-                Return E
-        End Select
-    End Function
 End Module
