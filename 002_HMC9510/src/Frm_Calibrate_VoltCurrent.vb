@@ -3,12 +3,21 @@
 ''' open and sets the radio buttons from word 0 (1 = user, 0 = internal); case 11 writes.
 ''' </summary>
 Public Class Frm_Calibrate_VoltCurrent
+    Inherits ValuePage
+    Friend WithEvents RadioButton1 As New RadioButton With {.AutoSize = True}
+    Friend WithEvents RadioButton2 As New RadioButton With {.AutoSize = True}
+
+    Public Sub New()
+        Dim p As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
+        p.Controls.AddRange({RadioButton1, RadioButton2})
+        Controls.Add(p)
+        ClientSize = New Size(420, 520)
+    End Sub
+
     Private Sub Frm_Calibrate_VoltCurrent_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RadioButton1.Text = Lang("用户修改选择", "用戶修改選擇", "User")
         RadioButton2.Text = Lang("内部修改选择", "內部修改選擇", "Internal")
-        BtnWrite.Text = Lang("写入", "寫入", "Write")
         ComCmd.ReadJZData = True
-        Timer1.Start()
     End Sub
 
     Private Sub Frm_Calibrate_VoltCurrent_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
