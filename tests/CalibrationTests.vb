@@ -24,6 +24,8 @@ Public Class CalibrationTests
                    d(9000) = 0
                    Assert.True(Ui.WaitFor(Function() p.RadioButton2.Checked))
                    OperatePower = 0 : Ui.Password = "2222"
+                   p.DataGridView1.CurrentCell = p.DataGridView1.Rows(5).Cells(0)
+                   Assert.False(p.DataGridView1.BeginEdit(True))
                    p.DataGridView1.Rows(5).Cells(1).Value = "999"
                    Assert.Equal({"9005=999"}, Prog.Writes(Sub()
                                                               p.BtnWrite.PerformClick()

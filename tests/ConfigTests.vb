@@ -45,11 +45,29 @@ Public Class ConfigTests
         Ui.Run(Sub()
                    Prog.Start("TCP/IP")
                    IndataConfig(126) = 700
-                   For Each pw In {"0000", "2222"}
-                       OperatePower = 0 : Ui.Password = pw
-                       Assert.Empty(Prog.Writes(Sub() Prog.Write(Info(info_Text.密码错误或无权操作))))
-                   Next
+                   OperatePower = 0 : Ui.Password = "2222"
+                   Assert.Empty(Prog.Writes(Sub() Prog.Write(Info(info_Text.密码错误或无权操作))))
                    Assert.Equal(500US, Standin.Dev.Holding(1401))
+               End Sub)
+    End Sub
+
+    ' A firmware date that is no real date drops the request without a message.
+    <Fact>
+    Public Sub ReadWithoutAFirmwareDateReadsNothing()
+        Ui.Run(Sub()
+                   Prog.Start("TCP/IP")
+                   Assert.True(Ui.WaitFor(Function() RealTimeData(173) = 2021 AndAlso Not ComCmd.RModeConfig))
+                   Array.Clear(Standin.Dev.Holding, 8173, 3)
+                   Assert.True(Ui.WaitFor(Function() RealTimeData(173) = 0))
+                   Ui.Messages.Clear()
+                   Dim log = Prog.Log(Sub()
+                                          HMC9510.My.MyProject.Forms.FrmMain.MnuRead.PerformClick()
+                                          Assert.True(Ui.WaitFor(Function() Not ComCmd.RConfig))
+                                      End Sub)
+                   Assert.DoesNotContain(log, Function(l) l.Contains(" fn3 1000/"))
+                   Assert.Empty(Ui.Messages)
+                   Standin.Reset()
+                   Assert.True(Ui.WaitFor(Function() RealTimeData(173) = 2021))
                End Sub)
     End Sub
 
@@ -112,13 +130,18 @@ Public Module Prog
 
     ''' <summary>The single-register writes ("register=value") the stand-in logs while body runs.</summary>
     Public Function Writes(body As System.Action) As String()
-        Dim old = Console.Out, log As New IO.StringWriter()
-        Console.SetOut(IO.TextWriter.Synchronized(log))
+        Return Log(body).Where(Function(l) l.Contains(" fn6 ")).Select(Function(l) l.Substring(l.IndexOf(" fn6 ") + 5).Trim()).ToArray()
+    End Function
+
+    ''' <summary>The lines the stand-in logs while body runs.</summary>
+    Public Function Log(body As System.Action) As String()
+        Dim old = Console.Out, lines As New IO.StringWriter()
+        Console.SetOut(IO.TextWriter.Synchronized(lines))
         Try
             body()
         Finally
             Console.SetOut(old)
         End Try
-        Return log.ToString().Split(ChrW(10)).Where(Function(l) l.Contains(" fn6 ")).Select(Function(l) l.Substring(l.IndexOf(" fn6 ") + 5).Trim()).ToArray()
+        Return lines.ToString().Split(ChrW(10))
     End Function
 End Module

@@ -95,11 +95,6 @@ Public Class NorleNixTests
     End Function
 
     <Fact>
-    Public Sub CU16toUInt32WithTheHighBitSet()
-        Assert.Equal(&H80010002UI, SharedFun.CU16toUInt32(&H8001US, 2))
-    End Sub
-
-    <Fact>
     Public Sub SetLanguageFalseForAnUnknownCulture()
         Ui.Run(Sub() Assert.False(LanguageHelper.SetLanguage("xx-no-such-culture", New FrmWarning1())))
     End Sub

@@ -101,9 +101,11 @@ Public Class PlcTests
         Ui.Run(Sub()
                    Standin.Start() : Standin.Reset()
                    Assert.True(Standin.Connect("TCP/IP"))
-                   Main.NumCoil.Value = 5
-                   Main.BtnRemote.PerformClick()
-                   Assert.True(Ui.WaitFor(Function() Standin.Dev.Coils(5)))
+                   For Each coil In {7, 9}
+                       Main.NumCoil.Text = CStr(coil)
+                       Main.BtnRemote.PerformClick()
+                       Assert.True(Ui.WaitFor(Function() Standin.Dev.Coils(coil)))
+                   Next
                    Assert.Equal(0, ComCmd.RemoteControl)
                End Sub)
     End Sub

@@ -9,7 +9,7 @@ Imports HMC9510
 Public Module Standin
     Public Dev As Device
     Public Grants As New List(Of Integer) From {0, 1, 2}
-    Public Const SerialPath As String = "/tmp/hmc9510-test-pc"
+    Public ReadOnly SerialPath As String = "/tmp/hmc9510-test-pc-" & Process.GetCurrentProcess().Id
     Private Socat As Process
 
     Public Sub Start()
@@ -20,11 +20,12 @@ Public Module Standin
         StartUsb(Dev, 15020)
         StartCloud(Dev, 18080, "10001")
         StartPerm(18081, "10001", Grants)
-        Process.Start("pkill", "-f hmc9510-test-dev").WaitForExit()
-        Socat = Process.Start("socat", "pty,raw,echo=0,link=" & SerialPath & " pty,raw,echo=0,link=/tmp/hmc9510-test-dev")
+        ' The shell ends socat when its input, held open by Socat, closes: when this run ends.
+        Dim devPath = SerialPath.Replace("-pc-", "-dev-")
+        Socat = Process.Start(New ProcessStartInfo("sh", "-c ""socat pty,raw,echo=0,link=" & SerialPath & " pty,raw,echo=0,link=" & devPath & " & read x; kill $!""") With
+                              {.UseShellExecute = False, .RedirectStandardInput = True})
         Threading.Thread.Sleep(500)
-        StartSerial(Dev, "/tmp/hmc9510-test-dev")
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Socat.Kill()
+        StartSerial(Dev, devPath)
     End Sub
 
     ''' <summary>The image again, as the stand-in starts with it.</summary>

@@ -7,10 +7,12 @@ Public Class SharedFun
     End Function
 
     ''' <summary>
-    ''' Whether the configuration of the connected module may be read. It needs the module name
-    ''' read on connecting; version and date (words 171 and 173 to 175) are not judged.
+    ''' Whether the configuration of the connected module may be read: the module name read on
+    ''' connecting is known, the firmware version (word 171) is not 0 and year, month and day
+    ''' (words 173 to 175) form a real date.
     ''' </summary>
     Public Shared Function PDVer_Date(ByVal ModName As String, ByVal Ver As UInt16, ByVal Year As UInt16, ByVal Month As UInt16, ByVal Day As UInt16) As Boolean
-        Return ModName <> ""
+        Return ModName <> "" AndAlso Ver <> 0 AndAlso Year >= 1 AndAlso Year <= 9999 AndAlso Month >= 1 AndAlso Month <= 12 _
+            AndAlso Day >= 1 AndAlso Day <= Date.DaysInMonth(Year, Month)
     End Function
 End Class

@@ -126,6 +126,7 @@ Partial Class FrmMain
         Me.ToolStripLabel4.Visible = False
         Me.ToolStripTextBox4.Name = "ToolStripTextBox4"
         Me.ToolStripTextBox4.ReadOnly = True
+        Me.ToolStripTextBox4.TextBox.MinimumSize = New System.Drawing.Size(120, 0)
         Me.ToolStripTextBox4.Visible = False
         '
         'TreeView1

@@ -165,6 +165,9 @@ Public Class FrmMain
     End Sub
 
     Private Sub BtnRemote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnRemote.Click
+        ' Mono's NumericUpDown can keep the old Value while the box shows a typed number.
+        Dim coil As Decimal
+        If Decimal.TryParse(NumCoil.Text, coil) Then NumCoil.Value = Math.Max(NumCoil.Minimum, Math.Min(NumCoil.Maximum, coil))
         If Allowed(_QXLX.控制) Then ComCmd.RemoteControl = NumCoil.Value + 1
     End Sub
 

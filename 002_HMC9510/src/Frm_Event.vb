@@ -10,6 +10,8 @@ Public Class Frm_Event
         DataGridView1.Columns(1).HeaderText = Lang("事件", "事件", "Event")
         DataGridView1.Columns(2).HeaderText = Lang("日期", "日期", "Date")
         DataGridView1.Columns(3).HeaderText = Lang("时间", "時間", "Time")
+        ' Mono sizes the columns to their headers only when asked; rows resize them again.
+        DataGridView1.AutoResizeColumns()
     End Sub
 
     Private Sub BtnRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnRead.Click

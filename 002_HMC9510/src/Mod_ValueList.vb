@@ -56,6 +56,7 @@ Module ValueList
             If r.Cells(0).Value Is Nothing Then
                 r.Cells(0).Value = name & "(" & i & ")"
                 r.ReadOnly = reg < 0
+                r.Cells(0).ReadOnly = True
                 If reg >= 0 Then r.Tag = reg + i - from
             End If
             Dim v As String = CStr(arr.GetValue(i))
