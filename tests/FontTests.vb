@@ -100,8 +100,7 @@ Public Class FontTests
         Ui.Run(Sub()
                    Standin.Start() : Standin.Reset()
                    Assert.True(Reconnect("USB"))
-                   Dim m = HMC9510.My.MyProject.Forms.FrmMain
-                   m.TreeView1.SelectedNode = m.TreeView1.Nodes(0).Nodes("语言字符")
+                   Prog.Page("语言字符")
                    Dim f = HMC9510.My.MyProject.Forms.Frm_Translate
                    f.TextBox1.Text = "AB" & vbCrLf & Ch
                    f.Button2.PerformClick()

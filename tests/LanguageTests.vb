@@ -8,12 +8,12 @@ Public Class LanguageTests
                    Dim f = HMC9510.My.MyProject.Forms.FrmMain
                    If Not f.Visible Then f.Show()
                    Try
-                       f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes("发电电流")
+                       Prog.Page("发电电流")
                        f.MnuLangE.PerformClick()
                        Assert.Equal(NorleNix.Common._Language.英文, NorleNix.Common.Language)
                        HMC9510.My.MySettings.Default.Reload()
                        Assert.Equal("1", HMC9510.My.MySettings.Default.Languange)
-                       f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes("发电电流")
+                       Prog.Page("发电电流")
                        Dim p = HMC9510.My.MyProject.Forms.Frm_GensCurrent
                        Assert.Same(p, fr)
                        Assert.Equal("Generator Current", p.GroupBox4.Text)

@@ -24,7 +24,7 @@ Public Class PlcTests
                    Standin.Start() : Standin.Reset()
                    WorkNum = 0
                    Assert.True(Standin.Connect("TCP/IP"))
-                   Main.TreeView1.SelectedNode = Main.TreeView1.Nodes(0).Nodes("PLC")
+                   Prog.Page("PLC")
                    Dim f = HMC9510.My.MyProject.Forms.Frm_PLC
                    Standin.Dev.Holding(1005) = 7
                    Assert.True(ReadConfiguration())

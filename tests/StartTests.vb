@@ -10,7 +10,7 @@ Public Class StartTests
                    Assert.IsType(Of HGM95XX)(ConfigControl)
                    Assert.True(f.TmrMain.Enabled)
                    Assert.True(f.TreeView1.Nodes(0).Nodes.Count > 0)
-                   f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes("发电电流")
+                   Prog.Page("发电电流")
                    Assert.Same(HMC9510.My.MyProject.Forms.Frm_GensCurrent, fr)
                End Sub)
     End Sub
