@@ -16,7 +16,13 @@ Public Class CloudTests
     Public Sub PermissionGatesReadWriteAndControl()
         Ui.Run(Sub()
                    Dim f = ToCloud()
+                   Dim client = NorleNix.Common.TCPCloudClient
                    Try
+                       ' Cloud chosen while no permission client exists yet: refused, without an error.
+                       NorleNix.Common.TCPCloudClient = Nothing
+                       f.MnuRead.PerformClick()
+                       NorleNix.Common.TCPCloudClient = client
+                       Assert.False(ComCmd.RConfig)
                        Standin.Grants.Clear()
                        Ui.Messages.Clear()
                        f.MnuRead.PerformClick()
@@ -30,6 +36,7 @@ Public Class CloudTests
                        Assert.True(ComCmd.RConfig)
                        Assert.True(Ui.WaitFor(Function() Ui.Messages.Contains(Info(ParaSet.info_Text.读取配置完成)), 60))
                    Finally
+                       NorleNix.Common.TCPCloudClient = client
                        Standin.Grants.Clear() : Standin.Grants.AddRange({0, 1, 2})
                    End Try
                End Sub)

@@ -71,6 +71,26 @@ Public Class ConfigTests
                End Sub)
     End Sub
 
+    ' The first register's write fails; Retry, once the link is back, writes it again.
+    <Fact>
+    Public Sub RetryAfterAFailedFirstWriteWritesItAgain()
+        Ui.Run(Sub()
+                   Dim f = Prog.Start("TCP/IP")
+                   f.TmrMain.Enabled = False
+                   Try
+                       IndataConfig.CopyTo(ModConfig, 0)
+                       IndataConfig(0) = ModConfig(0) + 1US
+                       CancelFlag = 1
+                       NorleNix.Common.Com_Err = True
+                       Ui.Retry = Sub() NorleNix.Common.Com_Err = False
+                       Assert.Equal({"1000=" & IndataConfig(0)}, Prog.Writes(Sub() Assert.True(WriteConfig())))
+                   Finally
+                       NorleNix.Common.Com_Err = False
+                       f.TmrMain.Enabled = True
+                   End Try
+               End Sub)
+    End Sub
+
     ' Cancel is clicked as soon as the device holds the first word; the write in flight then may
     ' still go, the last one not.
     <Fact>

@@ -90,6 +90,24 @@ Public Class FontTests
                End Sub)
     End Sub
 
+    ''' <summary>The menu writer of the older models: a last block more than half full goes whole into the string area.</summary>
+    <Fact>
+    Public Sub MenuWithAPartLastBlockIsWrittenWhole()
+        Ui.Run(Sub()
+                   Standin.Start() : Standin.Reset()
+                   Assert.True(Reconnect("USB"))
+                   Dim f = HMC9510.My.MyProject.Forms.FrmMain
+                   f.TmrMain.Enabled = False
+                   Try
+                       MenuString = String.Concat(Enumerable.Repeat("41", 3548))
+                       WriteFlashString()
+                       Assert.Equal(Enumerable.Repeat(CByte(&H41), 3548), FlashAt(Mod_ComProtocol.mainotherString_Addr, 3548))
+                   Finally
+                       f.TmrMain.Enabled = True
+                   End Try
+               End Sub)
+    End Sub
+
     ''' <summary>
     ''' Frm_Translate: Button2 writes the menu texts to the string area and the new character to
     ''' the font; "restore language font" writes the glyphs again, "restore standard font" sets the

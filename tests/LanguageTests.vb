@@ -51,15 +51,36 @@ Public Class LanguageTests
                    Dim kept = IndataConfig(86), lang = InitValue(1)
                    IndataConfig(86) = 3
                    InitValue(1) = 1
+                   ' A stored input code past its table ends the listing with the print error, and the
+                   ' next listing still opens the file.
+                   Dim code = IndataConfig(514), m2 = IndataConfig(1301), m3 = IndataConfig(1321)
+                   IndataConfig(514) = 9999
+                   Ui.Messages.Clear()
+                   HGM9580.PrintConfig()
+                   Assert.Equal({Info(ParaSet.info_Text.打印发生错误)}, Ui.Messages)
+                   IndataConfig(514) = code
+                   IndataConfig(1301) = IndataConfig(1281) + 1US : IndataConfig(1321) = IndataConfig(1281) + 2US
                    Ui.Messages.Clear()
                    Try
                        For Each p As System.Action In New System.Action() {AddressOf HGM91XX.PrintConfig, AddressOf HGM93XXMPU.PrintConfig, AddressOf HGM9580.PrintConfig}
                            IO.File.Delete(list)
                            p()
                            Assert.Contains("1P2W", IO.File.ReadAllText(list))
+                           If p.Method.DeclaringType Is GetType(HGM91XX) Then
+                               ' Each of the two outputs: its active type, then its function.
+                               Dim lines = IO.File.ReadAllLines(list).SkipWhile(Function(l) l <> "------------Config_Output------------").Skip(1).Take(4)
+                               Dim want = {ParaSet.OutputAv_E(IndataConfig(709)), ConfigControl.Output_E(IndataConfig(710)), ParaSet.OutputAv_E(IndataConfig(711)), ConfigControl.Output_E(IndataConfig(712))}
+                               Assert.Equal(want, lines.Select(Function(l) l.Substring(l.IndexOf("="c) + 1).Trim()))
+                           End If
+                           If p.Method.DeclaringType Is GetType(HGM93XXMPU) Then
+                               ' Maintenance 2 and 3 show their own registers.
+                               Assert.Contains(GetName(1301) & " = " & IndataConfig(1301), IO.File.ReadAllLines(list))
+                               Assert.Contains(GetName(1321) & " = " & IndataConfig(1321), IO.File.ReadAllLines(list))
+                           End If
                        Next
                    Finally
                        t.Stop()
+                       IndataConfig(514) = code : IndataConfig(1301) = m2 : IndataConfig(1321) = m3
                        IndataConfig(86) = kept
                        InitValue(1) = lang
                    End Try

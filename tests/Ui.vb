@@ -11,6 +11,8 @@ Public Module Ui
     Private Context As SynchronizationContext
     Public Messages As New List(Of String)
     Public Password As String = ""
+    ''' <summary>Run once when a box offers Retry, which is then pressed; Nothing closes the box.</summary>
+    Public Retry As Action
 
     Public Sub Run(body As Action)
         If Context Is Nothing Then
@@ -63,7 +65,14 @@ Public Module Ui
                 SyncLock Messages
                     Messages.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
                 End SyncLock
-                f.Close()
+                Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = "Retry")
+                If Retry IsNot Nothing AndAlso b IsNot Nothing Then
+                    Retry()
+                    Retry = Nothing
+                    b.PerformClick()
+                Else
+                    f.Close()
+                End If
             ElseIf f.GetType().Name = "InPW" AndAlso f.Visible Then
                 f.Controls.OfType(Of TextBox)().Single().Text = Password
                 CType(f.AcceptButton, Button).PerformClick()

@@ -540,7 +540,7 @@ Module Common
             ElseIf NorleNix.Common.ComStyle = NorleNix.Common._ComType.Com_CLOUD Then
                 '20210903
                 If NorleNix.Mod_HTTP.YunMaoID = "" Then
-                    Exit Function
+                    GoTo L1
                 End If
                 ' Over the cloud link the code cycles 1 to 250 and travels beside the frame
                 ' instead of in it.
@@ -1931,6 +1931,7 @@ L3:     If ReadWriteZiKu = False Then
             ' applied.
             Com.DropDownWidth = iWidth
         End Try
+        g1.Dispose()
     End Sub
     ''' <summary>
     ''' Every branch that replaces the object calls SetMonitoringControl, so the object is always

@@ -92,6 +92,7 @@ Public Partial Class Frm_GensCurrent
         Panel2.Enabled = CheckBox1.Checked
         Panel3.Enabled = CheckBox2.Checked
         Panel5.Enabled = CheckBox4.Checked
+        Panel4.Enabled = CheckBox3.Checked
         ReadValue()
     End Sub
 

@@ -201,6 +201,8 @@ Module HGM7200MainF
                             mw4 = InStr(OtherStrWord, myChar) + Len(StrWord)
                             If mw4 = Len(StrWord) Then
                                 mw4 = InStr(LabelStrWord, myChar) + Len(StrWord) + Len(OtherStrWord)
+                                ' A miss in all three tables leaves both lengths alone: 0 marks it.
+                                If mw4 = Len(StrWord) + Len(OtherStrWord) Then mw4 = 0
                             End If
                         End If
                         If mw4 = 0 Then
@@ -841,7 +843,7 @@ Module HGM7200MainF
     ''' that no range claims is skipped without a message.
     ''' </summary>
     Public Function WriteConfig() As Boolean
-        Dim i As UShort
+        Dim i As Integer
         Dim add As UShort = 0
         Dim Return1 As Boolean = True
         Dim ReturnValue As Boolean = False
@@ -1241,7 +1243,7 @@ Module HGM7200MainF
     ''' </summary>
     Public Sub WriteFlashString()
         ByteNum = MenuString
-        Dim ccount As Integer = CInt(Len(ByteNum) / 4096)
+        Dim ccount As Integer = Len(ByteNum) \ 4096
         If ComCmd.WConfig Then
             FrmMain.ToolStripProgressBar1.Value = 30
         Else
@@ -1476,11 +1478,11 @@ Module HGM7200MainF
                     Exit Sub
                 End If
             ElseIf WriteOther Then
-                If Not ReadWriteZiKu(0, 10, HGM9500_Chinese_Addr, Len(ByteNum), ByteNum) Then
+                If Not ReadWriteZiKu(0, 10, HGM9500_Other_Addr, Len(ByteNum), ByteNum) Then
                     WorkNum = 0
                     Exit Sub
                 End If
-                If (Not ReadWriteZiKu(0, 9, HGM9500_Chinese_Addr, 2, "0")) Then
+                If (Not ReadWriteZiKu(0, 9, HGM9500_Other_Addr, 2, "0")) Then
                     WorkNum = 0
                     Exit Sub
                 End If
@@ -1726,7 +1728,7 @@ Module HGM7200MainF
             End If
             Dim RealReadNumMax As Integer
             '170Ã»ÓÐOSÊÂ¼þ¼ÇÂ¼²éÑ¯¼õÉÙ¶ÁÈ¡µÄ¸öÊý
-            If (((InitValue(0) = "HMC9510") Or (InitValue(0) = "HMC9520") Or (InitValue(0) = "HGM9530") Or (InitValue(0) = "HGM9540")) And (RealTimeData(171) >= 83)) Then
+            If (((InitValue(0) = "HMC9510") Or (InitValue(0) = "HGM9520") Or (InitValue(0) = "HGM9530") Or (InitValue(0) = "HGM9540")) And (RealTimeData(171) >= 83)) Then
                 RealReadNumMax = 500
             Else
                 RealReadNumMax = 99

@@ -160,7 +160,7 @@ Public Class HGM91XX
         "145 油壓傳感器開路", "146 保留", "147 低燃油位", "148 保留", "149 保留", _
         "150 可編程傳感器1高警告", "151 可編程傳感器1低警告", "152 可編程傳感器1高停機", "153 可編程傳感器1低停機", "154 可編程傳感器2高警告", _
         "155 可編程傳感器2低警告", "156 可編程傳感器2高停機", "157 可編程傳感器2低停機", "158 油溫高警告", "159 油溫低警告", _
-        "160 油溫低停機", "161 保留", "162 箱溫高警告", "163 箱溫低警告", "164 箱溫高停機", _
+        "160 油溫高停機", "161 保留", "162 箱溫高警告", "163 箱溫低警告", "164 箱溫高停機", _
         "165 保留", "166 保留", "167 保留", "168 保留", "169 保留", _
         "170 保留", "171 保留", "172 保留", "173 保留", "174 保留", _
         "175 保留", "176 保留", "177 保留", "178 保留", "179 保留", _
@@ -1563,7 +1563,7 @@ Public Class HGM91XX
 
             kk = kk + 1
             ' Only indices 709 to 712 match a Case: two outputs, each with an active-type setting
-            ' and a function setting. Every other index in 709 to 794 adds no line.
+            ' and then its function. Every other index in 709 to 794 adds no line.
             For i = 709 To 794
                 Select Case i
                     Case 709, 711
@@ -1585,9 +1585,10 @@ Public Class HGM91XX
                             ss = GetName(i) & "=" & ConfigControl.Output_E(IndataConfig(i))
                         End If
 
-                        kk = kk + 1
-
+                        ' The function replaces the text parked after the active type.
                         tmpPrint(kk) = ss
+
+                        kk = kk + 1
 
                 End Select
             Next
@@ -1735,7 +1736,7 @@ Public Class HGM91XX
             PrintPreviewDialog1.ShowDialog()
 
         Catch e1 As Exception
-            streamToPrint.Close()
+            If streamToPrint IsNot Nothing Then streamToPrint.Close()
             MsgBox(Common.Info(ParaSet.info_Text.打印发生错误))
         End Try
 
@@ -1920,19 +1921,18 @@ Public Class HGM91XX
 
     ''' <summary>
     ''' Runs at the start of every preview render and every real print, so each run reads the file
-    ''' from its first line and numbers pages from 1. Simplified Chinese is decoded as GB2312 and
-    ''' Traditional as big5. English uses the StreamReader default, UTF-8 with byte-order-mark
-    ''' detection. The bytes written by Print in PrintConfig must be in the chosen encoding for the
-    ''' text to come out right.
+    ''' from its first line and numbers pages from 1. Both Chinese languages are decoded in the
+    ''' system ANSI code page, the one Print in PrintConfig writes. English uses the StreamReader
+    ''' default, UTF-8 with byte-order-mark detection, which reads the same ASCII text.
     ''' </summary>
     Private Shared Sub pd_BeginPrint(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintEventArgs)
 
         PageNum = 0
         If (InitValue(1) = 0) Then
 
-            streamToPrint = New System.IO.StreamReader(System.Windows.Forms.Application.StartupPath + "\PrintConfigHGM7XXXTemp.hgm", System.Text.Encoding.GetEncoding("GB2312"))
+            streamToPrint = New System.IO.StreamReader(System.Windows.Forms.Application.StartupPath + "\PrintConfigHGM7XXXTemp.hgm", System.Text.Encoding.Default)
         ElseIf (InitValue(1) = 2) Then
-            streamToPrint = New System.IO.StreamReader(System.Windows.Forms.Application.StartupPath + "\PrintConfigHGM7XXXTemp.hgm", System.Text.Encoding.GetEncoding("big5"))
+            streamToPrint = New System.IO.StreamReader(System.Windows.Forms.Application.StartupPath + "\PrintConfigHGM7XXXTemp.hgm", System.Text.Encoding.Default)
         Else
             streamToPrint = New System.IO.StreamReader(System.Windows.Forms.Application.StartupPath + "\PrintConfigHGM7XXXTemp.hgm")
         End If

@@ -1139,7 +1139,7 @@ Partial Public Class HGM93XXMPU
 
 
         Catch ex As Exception
-            streamToPrint.Close()
+            If streamToPrint IsNot Nothing Then streamToPrint.Close()
             ' Failures while setting up or showing the preview show the same print error message
             ' as failures while writing the file.
             MsgBox(Info(ParaSet.info_Text.打印发生错误), MsgBoxStyle.OkOnly)

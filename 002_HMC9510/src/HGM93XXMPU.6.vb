@@ -152,11 +152,11 @@ Partial Public Class HGM93XXMPU
         PageNum = 0
 
         If Define.InitValue(1) = 0 Then
-            ' The encoding must match how the temp file was written: GB2312 for Simplified, Big5
-            ' for Traditional, StreamReader's default UTF-8 otherwise.
-            streamToPrint = New System.IO.StreamReader(Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm", System.Text.Encoding.GetEncoding("GB2312"))
+            ' The encoding must match how the temp file was written: the system ANSI code page of
+            ' Print for both Chinese languages, StreamReader's default UTF-8 for the ASCII English.
+            streamToPrint = New System.IO.StreamReader(Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm", System.Text.Encoding.Default)
         ElseIf Define.InitValue(1) = 2 Then
-            streamToPrint = New System.IO.StreamReader(Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm", System.Text.Encoding.GetEncoding("big5"))
+            streamToPrint = New System.IO.StreamReader(Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm", System.Text.Encoding.Default)
         Else
             streamToPrint = New System.IO.StreamReader(Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm")
         End If

@@ -743,6 +743,7 @@ nextoutput:
             ' Closing flushes the listing to disk before pd_BeginPrint reads it back.
             FileClose(h)
         Catch ex As Exception
+            FileClose(h)
             MsgBox(Common.Info(ParaSet.info_Text.打印发生错误))
             Return
         End Try
@@ -771,7 +772,7 @@ nextoutput:
             PrintPreviewDialog1.ShowDialog()
             streamToPrint.Close()
         Catch ex As Exception
-            streamToPrint.Close()
+            If streamToPrint IsNot Nothing Then streamToPrint.Close()
             MsgBox(Common.Info(ParaSet.info_Text.打印发生错误))
         End Try
 
@@ -912,15 +913,15 @@ nextoutput:
         ' started from the preview dialog each run a full print job. Every job needs the temp file
         ' read from its first line and pages numbered from 1.
         PageNum = 0
-        ' The decoding follows the language switch: GB2312 for simplified Chinese, Big5 for
-        ' traditional Chinese, and StreamReader's default UTF-8 otherwise. The path must stay
-        ' identical to the one PrintConfig writes.
+        ' Both Chinese languages are decoded in the system ANSI code page that Print wrote them in,
+        ' and English in StreamReader's default UTF-8. The path must stay identical to the one
+        ' PrintConfig writes.
         If InitValue(1) = 0 Then
             streamToPrint = New IO.StreamReader _
-            (Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm", System.Text.Encoding.GetEncoding("GB2312"))
+            (Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm", System.Text.Encoding.Default)
         ElseIf InitValue(1) = 2 Then
             streamToPrint = New IO.StreamReader _
-            (Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm", System.Text.Encoding.GetEncoding("big5"))
+            (Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm", System.Text.Encoding.Default)
         Else
             streamToPrint = New IO.StreamReader _
             (Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm")
