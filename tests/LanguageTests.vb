@@ -74,8 +74,9 @@ Public Class LanguageTests
                            End If
                            If p.Method.DeclaringType Is GetType(HGM93XXMPU) Then
                                ' Maintenance 2 and 3 show their own registers.
-                               Assert.Contains(GetName(1301) & " = " & IndataConfig(1301), IO.File.ReadAllLines(list))
-                               Assert.Contains(GetName(1321) & " = " & IndataConfig(1321), IO.File.ReadAllLines(list))
+                               Dim lines = IO.File.ReadAllLines(list)
+                               Assert.Contains(GetName(1301) & " = " & IndataConfig(1301), lines)
+                               Assert.Contains(GetName(1321) & " = " & IndataConfig(1321), lines)
                            End If
                        Next
                    Finally
