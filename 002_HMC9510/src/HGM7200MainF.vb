@@ -463,7 +463,6 @@ Module HGM7200MainF
         ' PLC labels are encoded only when a PLC write was requested. Each field is 20 bytes, at a
         ' stride of 30 bytes.
         If ComCmd.WritePLC Then
-            Dim tempValue As String
             WriteZiKu(Config_string.函数1显示字符串, True)
             String_Conversion_Postion_PLC(Config_string.函数1显示字符串, 10)
             WriteZiKu(Config_string.函数2显示字符串, True)
@@ -515,9 +514,7 @@ Module HGM7200MainF
         ' byte whose table index is (lead - &HFA) * 256 + next byte. With the new method, bytes
         ' &HF0 to &HF9 index NewZK_Str the same way. Zero bytes are skipped and the result is
         ' trimmed, which removes the space padding.
-        Dim i, p As Integer
-        Dim mw1, mw3, mw4, mw5 As Short
-        Dim mw2 As UInt16
+        Dim i As Integer
         Dim str As String
         str = StrWord & OtherStrWord & LabelStrWord
         Dim tempStr As String = ""
@@ -558,7 +555,6 @@ Module HGM7200MainF
         ' giving "A" then "B". A lead byte found in the second half is kept in t and joined with
         ' the first byte of the next word.
         Dim j, t As Byte
-        Dim mw1, mw2 As UInt16
         Dim movWord As UInt16
         t = 0
         Dim tempStr As String
@@ -827,7 +823,6 @@ Module HGM7200MainF
     Public Function ReadConfig() As Boolean
         ' Returns False when Com_Hold is set or the read fails. Labels are decoded only after a
         ' successful ReadModConfig, so on failure they keep their previous values.
-        Dim i As Short
         If (NorleNix.Common.Com_Hold) Then
             Exit Function
         End If
@@ -1384,7 +1379,6 @@ Module HGM7200MainF
             FrmMain.ToolStripProgressBar1.Value = 70
         End If
         NowWriteZK = True
-        Dim ccount As Integer = CInt(Len(MenuString) / 2)
         If Not ReadWriteZiKu(0, 10, HGM9500_mainotherString_Addr, Len(ByteNum), ByteNum) Then
             MsgBox(Common.Info(info_Text.写入数据失败))
             Frm_Translate.Button2.Enabled = True
@@ -1669,7 +1663,6 @@ Module HGM7200MainF
     ''' keeps what was read so far.
     ''' </summary>
     Private Sub GetOtherLine()
-        Dim linenum As Integer = 0
         Dim str_line As String = ""
         Dim str_linev(25) As String
         Dim i As Integer
@@ -1680,8 +1673,6 @@ Module HGM7200MainF
         Dim readlen As Integer
         Try
 
-            Dim stream As FileStream
-            Dim m_StreamReader As StreamReader
             Filenum = FreeFile()
             FileOpen(Filenum, str_path, OpenMode.Input)
             While EOF(Filenum) <> True
@@ -1708,10 +1699,9 @@ Module HGM7200MainF
         ' per event into EventLog rows of category, name, date and time. Record k starts at 10002
         ' + 4 * (k - 1).
         Try
-            Dim add As UInt16
             Dim mstr As String
             Dim MB As Byte
-            Dim I, k, j, m As Integer
+            Dim I, k, j As Integer
             Dim Eventnum, RealNum As Integer
             If Not ReadWriteData(ModAddr, &H3, 10000, 2, 0) Then
                 Return False
