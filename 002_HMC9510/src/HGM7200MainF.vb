@@ -116,12 +116,12 @@ Module HGM7200MainF
     ''' words of &amp;H2020.
     ''' </summary>
     Public Sub string_Conversion_A(ByVal inString As String, ByVal N As UShort)
-        Dim j As Short, p, t As Short
+        Dim j As Short, p, tableCharCount As Short
         Dim myChar As String
-        Dim mw2 As UShort = &H1FF
-        Dim mw3 As UShort = &H1FF
-        Dim mw4 As UShort = &H1FF
-        Dim bw As UShort
+        Dim lowByte As UShort = &H1FF
+        Dim carryByte As UShort = &H1FF
+        Dim highByte As UShort = &H1FF
+        Dim wordIndex As UShort
         If Len(inString) > 0 Then
             If PD_ZK_NewMethod() Then
 #Region "PLC×ÖÄ»ÖÐÎÄÆÁ½»Ö¯£¬PLCºÍ½çÃæ×Ö¿â±íÎ»ÖÃÒ»ÖÂ"
@@ -130,24 +130,25 @@ Module HGM7200MainF
                 ' ZK_Info.NewZK_Str become &HF000 + index, each stored high byte first as two
                 ' bytes. Any other character is one byte, its ANSI code.
                 Dim bt_list As New List(Of Byte)
+                Dim tablePos, tableCode As UShort
                 For j = 1 To Len(inString)
                     myChar = Mid(inString, j, 1)
                     'ÁíÍâ×ÖÐÐ
                     If (AscW(myChar) >= &HFA) Or (Asc(myChar) < 0) Then
-                        mw2 = InStr(ZK_Info.FixZk_Str, myChar)
-                        If mw2 > 0 Then
+                        tablePos = InStr(ZK_Info.FixZk_Str, myChar)
+                        If tablePos > 0 Then
                             ' &HF9FF + position is &HFA00 + zero-based index. The third table
                             ' character gives &HFA02, sent as &HFA then &H02.
-                            mw3 = &HF9FF + mw2
-                            bt_list.Add(CByte(mw3 >> 8))         'High Bytes
-                            bt_list.Add(CByte(mw3 And &HFF))     'Low Bytes
+                            tableCode = &HF9FF + tablePos
+                            bt_list.Add(CByte(tableCode >> 8))         'High Bytes
+                            bt_list.Add(CByte(tableCode And &HFF))     'Low Bytes
                         Else '2016 04.26ÃÆ¹ú|¹«·Ö+ºÅ|
-                            mw2 = InStr(ZK_Info.NewZK_Str, myChar)
-                            If mw2 > 0 Then
+                            tablePos = InStr(ZK_Info.NewZK_Str, myChar)
+                            If tablePos > 0 Then
                                 ' &HEFFF + position is &HF000 + zero-based index.
-                                mw3 = &HEFFF + mw2
-                                bt_list.Add(CByte(mw3 >> 8))
-                                bt_list.Add(CByte(mw3 And &HFF))
+                                tableCode = &HEFFF + tablePos
+                                bt_list.Add(CByte(tableCode >> 8))
+                                bt_list.Add(CByte(tableCode And &HFF))
                             Else
                                 ' A character found in neither table still takes two bytes, both
                                 ' spaces.
@@ -183,81 +184,81 @@ Module HGM7200MainF
             Else
 
                 ' Older table layout, where the byte stream is packed into words as it is built.
-                ' mw2 holds the byte waiting to become a word's low half, mw4 the byte for the
-                ' high half, and mw3 a trail byte carried into the next word. &H1FF marks a slot
-                ' as empty because no byte can hold that value. t counts table characters, which
+                ' lowByte holds the byte waiting to become a word's low half, highByte the byte for the
+                ' high half, and carryByte a trail byte carried into the next word. &H1FF marks a slot
+                ' as empty because no byte can hold that value. tableCharCount counts table characters, which
                 ' take two bytes instead of one.
                 For j = 1 To Len(inString)
                     myChar = Mid(inString, j, 1)
                     '¸³³õÖµ
                     '·ÇÒì³£×Ö·û£¬ÀýÈç X-Y-¡Í²¨¶ÎµÈµÈ
                     If (AscW(myChar) >= &HFA) Or (Asc(myChar) < 0) Then
-                        t += 1
-                        mw4 = InStr(StrWord, myChar)
-                        If mw4 = 0 Then
-                            ' InStr returns 0 on a miss, so mw4 equals Len(StrWord) exactly when
+                        tableCharCount += 1
+                        highByte = InStr(StrWord, myChar)
+                        If highByte = 0 Then
+                            ' InStr returns 0 on a miss, so highByte equals Len(StrWord) exactly when
                             ' OtherStrWord also misses. That is the cue to try LabelStrWord, with
                             ' both lengths added.
-                            mw4 = InStr(OtherStrWord, myChar) + Len(StrWord)
-                            If mw4 = Len(StrWord) Then
-                                mw4 = InStr(LabelStrWord, myChar) + Len(StrWord) + Len(OtherStrWord)
+                            highByte = InStr(OtherStrWord, myChar) + Len(StrWord)
+                            If highByte = Len(StrWord) Then
+                                highByte = InStr(LabelStrWord, myChar) + Len(StrWord) + Len(OtherStrWord)
                                 ' A miss in all three tables leaves both lengths alone: 0 marks it.
-                                If mw4 = Len(StrWord) + Len(OtherStrWord) Then mw4 = 0
+                                If highByte = Len(StrWord) + Len(OtherStrWord) Then highByte = 0
                             End If
                         End If
-                        If mw4 = 0 Then
-                            mw4 = &H20
-                            mw3 = &H20
+                        If highByte = 0 Then
+                            highByte = &H20
+                            carryByte = &H20
                         Else
                             ' The table index is zero-based over StrWord, OtherStrWord and
                             ' LabelStrWord joined in that order. Lead byte = &HFA + index \ 256
                             ' and trail = index Mod 256, so position 301 gives index 300, lead
                             ' &HFB and trail &H2C.
-                            mw4 = mw4 - 1
-                            mw3 = mw4 Mod 256
-                            mw4 = &HFA + mw4 \ 256
+                            highByte = highByte - 1
+                            carryByte = highByte Mod 256
+                            highByte = &HFA + highByte \ 256
                         End If
                     Else
-                        mw4 = Asc(myChar)
-                        mw3 = &H1FF
+                        highByte = Asc(myChar)
+                        carryByte = &H1FF
                     End If
                     ' This is the first byte of a word, so it becomes the low half and any pending
                     ' trail byte moves up to be the high half.
-                    If mw2 = &H1FF Then
-                        mw2 = mw4
-                        mw4 = mw3
-                        mw3 = &H1FF
+                    If lowByte = &H1FF Then
+                        lowByte = highByte
+                        highByte = carryByte
+                        carryByte = &H1FF
                     End If
-                    If mw4 <> &H1FF Then
+                    If highByte <> &H1FF Then
                         ' In the tenth word a lead byte of &HFA or more would lose its trail, so a
                         ' space is stored in its place.
-                        If bw = 9 Then
-                            If mw4 >= &HFA Then
-                                mw4 = &H20
+                        If wordIndex = 9 Then
+                            If highByte >= &HFA Then
+                                highByte = &H20
                             End If
                         End If
-                        IndataConfig(N + bw) = (mw4 << 8) + mw2          '»»¸ø¸ßµÍ×Ö½Ú
+                        IndataConfig(N + wordIndex) = (highByte << 8) + lowByte          '»»¸ø¸ßµÍ×Ö½Ú
                         ' Ten words (20 bytes) is the field size. The rest of the text and the
                         ' padding below are skipped.
-                        If bw >= 9 Then Exit Sub
-                        mw2 = mw3
-                        mw4 = &H1FF
-                        mw3 = &H1FF
-                        bw += 1
+                        If wordIndex >= 9 Then Exit Sub
+                        lowByte = carryByte
+                        highByte = &H1FF
+                        carryByte = &H1FF
+                        wordIndex += 1
                     End If
                 Next
-                If mw2 = &H1FF Then mw2 = &H20
-                mw4 = &H20
-                mw3 = &H20
-                ' Pads the field to 20 bytes with spaces. After the loop j is Len + 1, so j + t is
+                If lowByte = &H1FF Then lowByte = &H20
+                highByte = &H20
+                carryByte = &H20
+                ' Pads the field to 20 bytes with spaces. After the loop j is Len + 1, so j + tableCharCount is
                 ' one past the byte count, and a word is emitted on every even p. For "ABC" (3
                 ' bytes) word 0 is "AB", word 1 is "C" plus a space, and then come eight words of
                 ' two spaces.
-                For p = j + t To 20
+                For p = j + tableCharCount To 20
                     If (p - 1) Mod 2 = 1 Then
-                        IndataConfig(N + bw) = (mw4 << 8) + mw2          '»»¸ø¸ßµÍ×Ö½Ú
-                        bw += 1
-                        mw2 = &H20
+                        IndataConfig(N + wordIndex) = (highByte << 8) + lowByte          '»»¸ø¸ßµÍ×Ö½Ú
+                        wordIndex += 1
+                        lowByte = &H20
                     End If
                 Next
             End If
