@@ -553,11 +553,11 @@ Module HGM7200MainF
     Public Function string_Conversion_B(ByVal N As Short) As String
         ' Decodes the ten words from InData(N) in the format written by string_Conversion_A. Each
         ' word is byte-swapped so that the first stored byte comes first: &H4241 becomes &H4142,
-        ' giving "A" then "B". A lead byte found in the second half is kept in t and joined with
+        ' giving "A" then "B". A lead byte found in the second half is kept in pendingLead and joined with
         ' the first byte of the next word.
-        Dim j, t As Byte
+        Dim j, pendingLead As Byte
         Dim movWord As UInt16
-        t = 0
+        pendingLead = 0
         Dim tempStr As String
         Dim tempValue As String
         Dim tempWord As UInt16 = 0
@@ -567,7 +567,7 @@ Module HGM7200MainF
                 tempWord = InData(N + j)
                 movWord = ((tempWord And &HFF) * 256) + (tempWord >> 8)
                 '¸ßµÍ×Ö½Ú½»»»
-                If t = 0 Then
+                If pendingLead = 0 Then
                     ' When the whole word is a table code, a lead of &HFA or more reads FixZk_Str
                     ' and &HF0 to &HF9 reads NewZK_Str. An index past the end of the table gives
                     ' two spaces.
@@ -596,24 +596,24 @@ Module HGM7200MainF
                         ' The lead byte is in the second half, so its trail is the first byte of
                         ' the next word.
                         If (movWord And &HFF) >= &HF0 Then
-                            t = movWord And &HFF
+                            pendingLead = movWord And &HFF
                         Else
                             tempValue = tempValue & Chr(movWord And &HFF)
-                            t = 0
+                            pendingLead = 0
                         End If
                     End If
                 Else
-                    ' t holds the lead byte carried over from the previous word, and the trail is
+                    ' pendingLead holds the lead byte carried over from the previous word, and the trail is
                     ' the high half of movWord.
-                    If t >= &HFA Then   '2016 04.26ÃÆ¹ú|¹«·Ö+ºÅ|
-                        tempWord = (t - &HFA) * &H100 + (movWord >> 8)
+                    If pendingLead >= &HFA Then   '2016 04.26ÃÆ¹ú|¹«·Ö+ºÅ|
+                        tempWord = (pendingLead - &HFA) * &H100 + (movWord >> 8)
                         If tempWord >= Len(ZK_Info.FixZk_Str) Then
                             tempValue = tempValue & "  "
                         Else
                             tempValue = tempValue & Mid(ZK_Info.FixZk_Str, tempWord + 1, 1)
                         End If
                     Else
-                        tempWord = (t - &HF0) * &H100 + (movWord >> 8)
+                        tempWord = (pendingLead - &HF0) * &H100 + (movWord >> 8)
                         If tempWord >= Len(ZK_Info.NewZK_Str) Then
                             tempValue = tempValue & "  "
                         Else
@@ -622,10 +622,10 @@ Module HGM7200MainF
                     End If
 
                     If (movWord And &HFF) >= &HF0 Then
-                        t = movWord And &HFF
+                        pendingLead = movWord And &HFF
                     Else
                         tempValue = tempValue & Chr(movWord And &HFF)
-                        t = 0
+                        pendingLead = 0
                     End If
                 End If
             Next
@@ -638,7 +638,7 @@ Module HGM7200MainF
                 tempWord = InData(N + j)
                 movWord = ((tempWord And &HFF) * 256) + (tempWord >> 8)
                 '¸ßµÍ×Ö½Ú½»»»
-                If t = 0 Then
+                If pendingLead = 0 Then
                     If movWord >= &HFA00 Then   '2016 04.26ÃÆ¹ú|¹«·Ö+ºÅ|
                         tempWord = ((movWord >> 8) - &HFA) * &H100 + (movWord And &HFF)
                         If tempWord >= Len(StrWord) + Len(OtherStrWord) + Len(LabelStrWord) Then
@@ -655,14 +655,14 @@ Module HGM7200MainF
                     Else
                         tempValue = tempValue & Chr(movWord >> 8)
                         If (movWord And &HFF) >= &HFA Then
-                            t = movWord And &HFF
+                            pendingLead = movWord And &HFF
                         Else
                             tempValue = tempValue & Chr(movWord And &HFF)
-                            t = 0
+                            pendingLead = 0
                         End If
                     End If
                 Else
-                    tempWord = (t - &HFA) * &H100 + (movWord >> 8)
+                    tempWord = (pendingLead - &HFA) * &H100 + (movWord >> 8)
                     If tempWord >= Len(StrWord) + Len(OtherStrWord) Then
                         tempWord = tempWord - Len(StrWord) - Len(OtherStrWord)
                         tempValue = tempValue & Mid(LabelStrWord, tempWord + 1, 1)
@@ -673,10 +673,10 @@ Module HGM7200MainF
                         tempValue = tempValue & Mid(StrWord, tempWord + 1, 1)
                     End If
                     If (movWord And &HFF) >= &HFA Then
-                        t = movWord And &HFF
+                        pendingLead = movWord And &HFF
                     Else
                         tempValue = tempValue & Chr(movWord And &HFF)
-                        t = 0
+                        pendingLead = 0
                     End If
                 End If
             Next
