@@ -841,7 +841,7 @@ Module HGM7200MainF
     Public Function WriteConfig() As Boolean
         Dim i As Integer
         Dim add As UShort = 0
-        Dim Return1 As Boolean = True
+        Dim skipIndex As Boolean = True
         Dim ReturnValue As Boolean = False
 
         If (NorleNix.Common.Com_Hold) Then
@@ -850,56 +850,56 @@ Module HGM7200MainF
         '±£´æÁ½´Î²»Ò»ÖÂ£¬µ¥¸ö²ÎÊýÐ´Èë
         For i = 0 To IndataConfig.GetLongLength(0) - 1
             If (ModConfig(i) <> IndataConfig(i)) And (CancelFlag <> 0) Then
-                ' Return1 = True means skip this index. The range checks below run in order, and a
+                ' skipIndex = True means skip this index. The range checks below run in order, and a
                 ' later one may claim or release the same index, so their order matters.
-                Return1 = True
+                skipIndex = True
                 If i < 26 Then
                     ' For example, index 5 is written to register 1005, index 40 to 1201 and index
                     ' 514 to 2500.
                     add = 1000 + i                   'Ð´Êý¾ÝÆðÊ¼µØÖ·
-                    Return1 = False
+                    skipIndex = False
                 End If
                 If (i >= 26) And (i < 39) Then
                     add = 1100 + i - 26 'Ð´Êý¾ÝÆðÊ¼µØÖ·
-                    Return1 = False
+                    skipIndex = False
                 End If
                 If (i >= 39) And (i < 86) Then
                     add = 1200 + i - 39
-                    Return1 = False
+                    skipIndex = False
                     ' Indexes 79 to 83 need RealTimeData(171) of at least 87, and indexes 84 and
                     ' 85 need at least 88; otherwise they are skipped.
-                    If (i >= 79 And RealTimeData(171) < 87) Then Return1 = True
-                    If (i >= 84 And RealTimeData(171) < 88) Then Return1 = True
+                    If (i >= 79 And RealTimeData(171) < 87) Then skipIndex = True
+                    If (i >= 84 And RealTimeData(171) < 88) Then skipIndex = True
 
                 End If
                 If (i >= 86) And (i < 125) Then
                     add = 1300 + i - 86
-                    Return1 = False
+                    skipIndex = False
                 End If
                 If (i >= 125) And (i < 144) Then
                     add = 1400 + i - 125
-                    Return1 = False
+                    skipIndex = False
                 End If
                 If (i >= 144) And (i < 152) Then
                     add = 1500 + i - 144
-                    Return1 = False
-                    If (i >= 151 And RealTimeData(171) < 88) Then Return1 = True
+                    skipIndex = False
+                    If (i >= 151 And RealTimeData(171) < 88) Then skipIndex = True
                 End If
                 If (i >= 152) And (i < 162) Then
                     add = 1600 + i - 152
-                    Return1 = False
+                    skipIndex = False
                 End If
                 If (i >= 162) And (i < 269) Then
                     add = 1700 + i - 162
-                    Return1 = False
+                    skipIndex = False
                 End If
                 If (i >= 269) And (i < 287) Then
                     add = 1900 + i - 269
-                    Return1 = False
+                    skipIndex = False
                 End If
                 If (i >= 287) And (i < 514) Then
                     add = 2000 + i - 287
-                    Return1 = False
+                    skipIndex = False
                 End If
                 Dim extdy As Short = 0
                 If RealTimeData(170) = 9610 Or RealTimeData(170) = 9620 Or RealTimeData(170) = 9560 Or RealTimeData(170) = 9311 Or RealTimeData(170) = 9321 Or RealTimeData(170) = 9530 Or RealTimeData(170) = 9540 Then
@@ -923,7 +923,7 @@ Module HGM7200MainF
                 ' extdy to 708, are never written (extdy 75 skips 634 to 708).
                 If (i >= 514) And (i < 709 - extdy) Then
                     add = 2500 + i - 514
-                    Return1 = False
+                    skipIndex = False
                 End If
                 ' Continue For also skips the progress bar update for these indexes.
                 If (i >= 709 - extdy) And (i < 709) Then
@@ -939,19 +939,19 @@ Module HGM7200MainF
                         End If
                     End If
                     add = 3000 + i - 709
-                    Return1 = False
+                    skipIndex = False
                 End If
                 If (i >= 895) And (i < 905) Then
                     add = 4000 + i - 895
-                    Return1 = False
+                    skipIndex = False
                 End If
                 If (i >= 905) And (i < 915) Then
                     add = 4100 + i - 905
-                    Return1 = False
+                    skipIndex = False
                 End If
                 If (i >= 915) And (i < 925) Then
                     add = 4200 + i - 915
-                    Return1 = False
+                    skipIndex = False
                 End If
                 ' VB compares a string against a number numerically, so "9510" and 9510 test the
                 ' same here.
@@ -961,44 +961,44 @@ Module HGM7200MainF
                     If RealTimeData(170) = "9560" And RealTimeData(171) >= 30 Then
                         If (i >= 925) And (i < 952) Then
                             add = 1026 + i - 925
-                            Return1 = False
+                            skipIndex = False
                         End If
                     ElseIf (i >= 925) And (i < 944) Then
                         add = 1026 + i - 925
-                        Return1 = False
+                        skipIndex = False
                     End If
                     If (i >= 952) And (i < 967) Then
                         add = 1419 + i - 952
-                        Return1 = False
+                        skipIndex = False
                     End If
                     If (i >= 967) And (i < 991) Then
                         add = 1610 + i - 967
-                        Return1 = False
+                        skipIndex = False
                     End If
                     If (i >= 991) And (i < 1095) Then
                         add = 4300 + i - 991
-                        Return1 = False
+                        skipIndex = False
                     End If
                     ' The ranges from 1361 to 1636 are written only for these codes, and for the
                     ' two codes below only when RealTimeData(171) is 13 or more.
                     If RealTimeData(170) = 9510 Or RealTimeData(170) = 9520 Or RealTimeData(170) = 9530 Or RealTimeData(170) = 9540 Then
                         If (i >= 1361) And (i < 1603) Then
                             add = 5000 + i - 1361
-                            Return1 = False
+                            skipIndex = False
                         End If
                         If (i >= 1603) And (i < 1637) Then
                             add = 6000 + i - 1603
-                            Return1 = False
+                            skipIndex = False
                         End If
                     End If
                     If (RealTimeData(170) = 9311 Or RealTimeData(170) = 9321) AndAlso RealTimeData(171) >= 13 Then
                         If (i >= 1361) And (i < 1603) Then
                             add = 5000 + i - 1361
-                            Return1 = False
+                            skipIndex = False
                         End If
                         If (i >= 1603) And (i < 1637) Then
                             add = 6000 + i - 1603
-                            Return1 = False
+                            skipIndex = False
                         End If
                     End If
                     ' Without WriteSync, the listed offsets within the 991 block (register 4300 +
@@ -1006,123 +1006,123 @@ Module HGM7200MainF
                     If Not WriteSync AndAlso ((i >= 991) And (i < 1095)) Then
                         Select Case i - 991
                             Case 5, 7, 8, 10 To 13, 15, 16, 18 To 37, 40, 51 To 54, 59, 60
-                                Return1 = True
+                                skipIndex = True
                         End Select
                     End If
                     If RealTimeData(170) = 9311 Or RealTimeData(170) = 9321 Then
                         If (i >= 1191) And (i < 1216) Then
                             add = 1634 + i - 1191
-                            Return1 = False
+                            skipIndex = False
                         End If
                         If (i >= 1216) And (i < 1280) Then
                             add = 1918 + i - 1216
-                            Return1 = False
+                            skipIndex = False
                         End If
                         If RealTimeData(171) >= 75 Then
                             If (i >= 1280) And (i < 1361) Then
                                 add = 4600 + i - 1280
-                                Return1 = False
+                                skipIndex = False
                             End If
                         ElseIf (i >= 1280) And (i < 1340) Then
-                            Return1 = False
+                            skipIndex = False
                             add = 4600 + i - 1280
                         End If
                     End If
                     If (RealTimeData(170) = 9560 And RealTimeData(171) >= 25) AndAlso ((i >= 1216) And (i < 1280)) Then
                         add = 1918 + i - 1216
-                        Return1 = False
+                        skipIndex = False
                     End If
                     If RealTimeData(170) = 9530 Or RealTimeData(170) = 9540 Then
                         If (i >= 1637) And (i < 2075) Then
                             add = 7000 + i - 1637
-                            Return1 = False
+                            skipIndex = False
                         End If
                         If (i >= 2075) And (i < 2513) Then
                             add = 7438 + i - 2075
-                            Return1 = False
+                            skipIndex = False
                         End If
                     End If
                     If (RealTimeData(170) = 9311 Or RealTimeData(170) = 9321) AndAlso RealTimeData(171) >= 13 Then
                         If (i >= 1637) And (i < 2075) Then
                             add = 7000 + i - 1637
-                            Return1 = False
+                            skipIndex = False
                         End If
                         If (i >= 2075) And (i < 2513) Then
                             add = 7438 + i - 2075
-                            Return1 = False
+                            skipIndex = False
                         End If
                     End If
                     If InitValue(0) = "HMC9510" Or InitValue(0) = "HGM9520" Or InitValue(0) = "HGM9530" Or InitValue(0) = "HGM9540" Then
                         If RealTimeData(171) >= 75 Then
                             If (i >= 2513) And (i < 2518) Then
                                 add = 1113 + i - 2513
-                                Return1 = False
+                                skipIndex = False
                             End If
                         ElseIf RealTimeData(171) >= 34 AndAlso ((i >= 2513) And (i < 2517)) Then
                             add = 1113 + i - 2513
-                            Return1 = False
+                            skipIndex = False
                         End If
                     End If
                     If InitValue(0) = "HGM9310MPU(CAN)" Or InitValue(0) = "HGM9320MPU(CAN)" Then
                         If RealTimeData(171) >= 73 Then
                             If (i >= 2513) And (i < 2518) Then
                                 add = 1113 + i - 2513
-                                Return1 = False
+                                skipIndex = False
                             End If
                         ElseIf RealTimeData(171) >= 25 AndAlso ((i >= 2513) And (i < 2517)) Then
                             add = 1113 + i - 2513
-                            Return1 = False
+                            skipIndex = False
                         End If
                     End If
                     If (RealTimeData(170) = 9311 Or RealTimeData(170) = 9321) AndAlso RealTimeData(171) >= 41 AndAlso ((i >= 2518) And (i < 2618)) Then
                         add = 6800 + i - 2518
-                        Return1 = False
+                        skipIndex = False
                     End If
                     If (RealTimeData(170) = 9510 Or RealTimeData(170) = 9520 Or RealTimeData(170) = 9530 Or RealTimeData(170) = 9540) AndAlso RealTimeData(171) >= 44 AndAlso ((i >= 2518) And (i < 2618)) Then
                         add = 6800 + i - 2518
-                        Return1 = False
+                        skipIndex = False
                     End If
                     If (RealTimeData(170) = 9311 Or RealTimeData(170) = 9321) AndAlso RealTimeData(171) >= 47 AndAlso ((i >= 2618) And (i < 2978)) Then
                         ' add is UShort, so these addresses above 32767 fit.
                         add = 32768 + i - 2618
-                        Return1 = False
+                        skipIndex = False
                     End If
                     If RealTimeData(170) = 9530 Or RealTimeData(170) = 9540 Then
                         If RealTimeData(171) >= 52 AndAlso ((i >= 2978) And (i < 3324)) Then
                             add = 32768 + i - 2978
-                            Return1 = False
+                            skipIndex = False
                         End If
                     End If
                 ElseIf RealTimeData(170) = 9120 Then
                     If (i >= 925) And (i < 1095) Then
-                        Return1 = True
+                        skipIndex = True
                     End If
                     If (i >= 1095) And (i < 1101) Then
                         add = 1419 + i - 1095
-                        Return1 = False
+                        skipIndex = False
                     End If
                     If (i >= 1101) And (i < 1191) Then
                         add = 2227 + i - 1101
-                        Return1 = False
+                        skipIndex = False
                     End If
                     If i >= 1191 Then
-                        Return1 = True
+                        skipIndex = True
                     End If
                 ElseIf i >= 925 Then
-                    Return1 = True
+                    skipIndex = True
                 End If
                 ' Index 39 is held back for these devices when its new value is 41 or more and
                 ' RealTimeData(171) is below 78.
                 If (RealTimeData(170) = 9311 Or RealTimeData(170) = 9321) AndAlso RealTimeData(171) < 78 AndAlso i = 39 AndAlso IndataConfig(39) >= 41 Then
-                    Return1 = True
+                    skipIndex = True
                 End If
                 ' This check runs last and outside the device tests, so it applies to every device
                 ' code.
                 If (i >= 3324) And (i < 3336) Then
                     add = 3800 + i - 3324
-                    Return1 = False
+                    skipIndex = False
                 End If
-                If Return1 = False Then
+                If skipIndex = False Then
                     ReturnValue = ReadWriteData(0, 6, add, IndataConfig(i), 0)    'Ð´Ö¸Áî
                     If ReturnValue = False Then
                         Dim answer As Integer
