@@ -768,10 +768,10 @@ Module WorkMain
 
                                     ' CheckZK returns 1 when the font matches and 0 when the step
                                     ' should restart. Any other value asks whether to rewrite.
-                                    Dim i As Integer = CheckZK()
-                                    If i = 1 Then
+                                    Dim checkResult As Integer = CheckZK()
+                                    If checkResult = 1 Then
                                         ZK_Info.ReWriteZK = False
-                                    ElseIf i = 0 Then '20120903
+                                    ElseIf checkResult = 0 Then '20120903
                                         WorkNum = 0
                                         Exit Sub
                                     Else
@@ -931,16 +931,16 @@ Module WorkMain
                     WorkNum = 0
                     Return False
                 End If
-                Dim Bool1 As Boolean, Bool2 As Boolean
+                Dim anyNonZero As Boolean, anyNot65535 As Boolean
                 For I As Integer = 0 To ZK_Info.NewZK_Num - 1
-                    If InData(I) <> 0 Then Bool1 = True
-                    If InData(I) <> 65535 Then Bool2 = True
+                    If InData(I) <> 0 Then anyNonZero = True
+                    If InData(I) <> 65535 Then anyNot65535 = True
                     str = Mid(Hex(InData(I) + 65536), 2, 4)
                     ZK_Info.NewZK_Unicode = ZK_Info.NewZK_Unicode & str
                     ZK_Info.NewZK_Str = ZK_Info.NewZK_Str & ChrW(InData(I))
                 Next
                 ' A block that is all 0 or all 65535 is treated as empty.
-                If Bool1 = False Or Bool2 = False Then
+                If anyNonZero = False Or anyNot65535 = False Then
                     ZK_Info.NewZK_Num = 0
                     ZK_Info.NewZK_Str = ""
                     ZK_Info.NewZK_Unicode = ""
