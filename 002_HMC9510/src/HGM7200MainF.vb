@@ -1123,7 +1123,7 @@ Module HGM7200MainF
                     skipIndex = False
                 End If
                 If skipIndex = False Then
-                    ReturnValue = ReadWriteData(0, 6, add, IndataConfig(i), 0)    'Ð´Ö¸Áî
+                    ReturnValue = ReadWriteData(0, RW_SingleReg, add, IndataConfig(i), 0)    'Ð´Ö¸Áî
                     If ReturnValue = False Then
                         Dim answer As Integer
                         ' RetryCancel (5) already contains the YesNo bit (4), so the dialog shows
@@ -1182,7 +1182,7 @@ Module HGM7200MainF
         Dim add As UInt16
         If WStrWordUcodeFlag Then
             add = 2
-            ReadWriteData(0, 6, 20000, Len(StrWord), 0)
+            ReadWriteData(0, RW_SingleReg, 20000, Len(StrWord), 0)
         Else
             add = 2
         End If
@@ -1225,7 +1225,7 @@ Module HGM7200MainF
         If Not ReadWriteZiKu(0, 10, 20008, Len(ZK_Info.NewZK_Unicode), ZK_Info.NewZK_Unicode) Then
             Return False
         End If
-        If Not ReadWriteData(0, 6, 20001, CUShort(Len(ZK_Info.NewZK_Str)), CUShort(0)) Then
+        If Not ReadWriteData(0, RW_SingleReg, 20001, CUShort(Len(ZK_Info.NewZK_Str)), CUShort(0)) Then
             Return False
         End If
 
@@ -1704,7 +1704,7 @@ Module HGM7200MainF
             Dim MB As Byte
             Dim I, k, j As Integer
             Dim Eventnum, RealNum As Integer
-            If Not ReadWriteData(ModAddr, &H3, 10000, 2, 0) Then
+            If Not ReadWriteData(ModAddr, RW_MultiReg, 10000, 2, 0) Then
                 Return False
             End If
             FrmMain.ToolStripProgressBar1.Value = 2
@@ -1732,7 +1732,7 @@ Module HGM7200MainF
                 For I = 1 To Eventnum
                     ' The highest record is read first: with Eventnum 3 the reads are at 10010,
                     ' 10006 and 10002.
-                    If Not ReadWriteData(ModAddr, &H3, 10000 + 4 * (Eventnum - I + 1) - 2, 4, 0) Then
+                    If Not ReadWriteData(ModAddr, RW_MultiReg, 10000 + 4 * (Eventnum - I + 1) - 2, 4, 0) Then
                         ReadEventlog = False
                         Exit Function
                     End If
@@ -1800,7 +1800,7 @@ Module HGM7200MainF
                 If (((InitValue(0) = "HMC9510") Or (InitValue(0) = "HGM9520") Or (InitValue(0) = "HGM9530") Or (InitValue(0) = "HGM9540")) And (RealTimeData(171) >= 83)) Then
                     j = k
                     For I = 1 To Eventnum
-                        If Not ReadWriteData(ModAddr, &H3, 12005 + 3 * (Eventnum - I), 3, 0) Then
+                        If Not ReadWriteData(ModAddr, RW_MultiReg, 12005 + 3 * (Eventnum - I), 3, 0) Then
                             ReadEventlog = False
                             Exit Function
                         End If
@@ -1816,7 +1816,7 @@ Module HGM7200MainF
                 k = j
                 If RealNum = 0 Then
                     For I = 1 To Eventnum
-                        If Not ReadWriteData(ModAddr, &H3, 10000 + 4 * (Eventnum - I) + 2, 4, 0) Then
+                        If Not ReadWriteData(ModAddr, RW_MultiReg, 10000 + 4 * (Eventnum - I) + 2, 4, 0) Then
                             ReadEventlog = False
                             Exit Function
                         End If
@@ -1877,7 +1877,7 @@ Module HGM7200MainF
                     If (((InitValue(0) = "HMC9510") Or (InitValue(0) = "HGM9520") Or (InitValue(0) = "HGM9530") Or (InitValue(0) = "HGM9540")) And (RealTimeData(171) >= 83)) Then
                         j = k
                         For I = 1 To Eventnum
-                            If Not ReadWriteData(ModAddr, &H3, 12005 + 3 * (Eventnum - I), 3, 0) Then
+                            If Not ReadWriteData(ModAddr, RW_MultiReg, 12005 + 3 * (Eventnum - I), 3, 0) Then
                                 ReadEventlog = False
                                 Exit Function
                             End If
@@ -1893,7 +1893,7 @@ Module HGM7200MainF
                     ' When RealNum is set, records RealNum down to 1 are read first, then Eventnum
                     ' down to RealNum + 1. Eventnum 5 with RealNum 2 gives records 2, 1, 5, 4, 3.
                     For I = 1 To RealNum
-                        If Not ReadWriteData(ModAddr, &H3, 10000 + 4 * (RealNum - I + 1) - 2, 4, 0) Then
+                        If Not ReadWriteData(ModAddr, RW_MultiReg, 10000 + 4 * (RealNum - I + 1) - 2, 4, 0) Then
                             ReadEventlog = False
                             Exit Function
                         End If
@@ -1953,7 +1953,7 @@ Module HGM7200MainF
                     If (((InitValue(0) = "HMC9510") Or (InitValue(0) = "HGM9520") Or (InitValue(0) = "HGM9530") Or (InitValue(0) = "HGM9540")) And (RealTimeData(171) >= 83)) Then
                         j = k
                         For I = 1 To RealNum
-                            If Not ReadWriteData(ModAddr, &H3, 12005 + 3 * (RealNum - I), 3, 0) Then
+                            If Not ReadWriteData(ModAddr, RW_MultiReg, 12005 + 3 * (RealNum - I), 3, 0) Then
                                 ReadEventlog = False
                                 Exit Function
                             End If
@@ -1969,7 +1969,7 @@ Module HGM7200MainF
                     k = j
 
                     For I = RealNum + 1 To Eventnum
-                        If Not ReadWriteData(ModAddr, &H3, 10000 + 4 * (Eventnum - I + RealNum + 1) - 2, 4, 0) Then
+                        If Not ReadWriteData(ModAddr, RW_MultiReg, 10000 + 4 * (Eventnum - I + RealNum + 1) - 2, 4, 0) Then
                             ReadEventlog = False
                             Exit Function
                         End If
@@ -2030,7 +2030,7 @@ Module HGM7200MainF
                     If (((InitValue(0) = "HMC9510") Or (InitValue(0) = "HGM9520") Or (InitValue(0) = "HGM9530") Or (InitValue(0) = "HGM9540")) And (RealTimeData(171) >= 83)) Then
                         j = k
                         For I = RealNum + 1 To Eventnum
-                            If Not ReadWriteData(ModAddr, &H3, 12005 + 3 * (Eventnum - I + RealNum), 3, 0) Then
+                            If Not ReadWriteData(ModAddr, RW_MultiReg, 12005 + 3 * (Eventnum - I + RealNum), 3, 0) Then
                                 ReadEventlog = False
                                 Exit Function
                             End If
@@ -2058,7 +2058,7 @@ Module HGM7200MainF
     ''' threshold of 99.
     ''' </summary>
     Public Function ReadEventlog_More() As Boolean
-        If Not ReadWriteData(ModAddr, &H3, 10000, 2, 0) Then
+        If Not ReadWriteData(ModAddr, RW_MultiReg, 10000, 2, 0) Then
             ReadEventlog_More = False
             Exit Function
         End If
@@ -2084,7 +2084,7 @@ Module HGM7200MainF
         J = 0
         If Eventnum < 99 Then
             For I = 1 To Eventnum
-                If Not ReadWriteData(ModAddr, &H3, 10000 + 30 * (Eventnum - I) + 2, 30, 0) Then
+                If Not ReadWriteData(ModAddr, RW_MultiReg, 10000 + 30 * (Eventnum - I) + 2, 30, 0) Then
                     ReadEventlog_More = False
                     Exit Function
                 End If
@@ -2162,7 +2162,7 @@ Module HGM7200MainF
         Else
             If RealNum = 0 Then
                 For I = 1 To Eventnum
-                    If Not ReadWriteData(ModAddr, &H3, 10000 + 30 * (Eventnum - I) + 2, 30, 0) Then
+                    If Not ReadWriteData(ModAddr, RW_MultiReg, 10000 + 30 * (Eventnum - I) + 2, 30, 0) Then
                         ReadEventlog_More = False
                         Exit Function
                     End If
@@ -2234,7 +2234,7 @@ Module HGM7200MainF
                 Next
             Else
                 For I = 1 To RealNum
-                    If Not ReadWriteData(ModAddr, &H3, 10000 + 30 * (RealNum - I) + 2, 30, 0) Then
+                    If Not ReadWriteData(ModAddr, RW_MultiReg, 10000 + 30 * (RealNum - I) + 2, 30, 0) Then
                         ReadEventlog_More = False
                         Exit Function
                     End If
@@ -2305,7 +2305,7 @@ Module HGM7200MainF
                     J += 1
                 Next
                 For I = RealNum + 1 To Eventnum
-                    If Not ReadWriteData(ModAddr, &H3, 10000 + 30 * (Eventnum - I + RealNum) + 2, 30, 0) Then
+                    If Not ReadWriteData(ModAddr, RW_MultiReg, 10000 + 30 * (Eventnum - I + RealNum) + 2, 30, 0) Then
                         ReadEventlog_More = False
                         Exit Function
                     End If

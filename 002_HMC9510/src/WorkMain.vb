@@ -71,7 +71,7 @@ Module WorkMain
                 End If
                 If ZK_Info.Restore_BZZK Then
                     ZK_Info.Restore_BZZK = False
-                    If ReadWriteData(0, 6, 20001, 0, 0) = False Then 'Unicode数量置0
+                    If ReadWriteData(0, RW_SingleReg, 20001, 0, 0) = False Then 'Unicode数量置0
                         MsgBox(Info(ParaSet.info_Text.恢复失败), MsgBoxStyle.OkOnly + MsgBoxStyle.Information, Info(ParaSet.info_Text.提示))
                     ElseIf ClrFlashZK_New() = True Then
                         MsgBox(Info(ParaSet.info_Text.恢复成功), MsgBoxStyle.OkOnly + MsgBoxStyle.Information, Info(ParaSet.info_Text.提示))
