@@ -1701,7 +1701,7 @@ Module HGM7200MainF
         ' + 4 * (k - 1).
         Try
             Dim mstr As String
-            Dim MB As Byte
+            Dim category As Byte
             Dim I, k, j As Integer
             Dim Eventnum, RealNum As Integer
             If Not ReadWriteData(ModAddr, RW_MultiReg, 10000, 2, 0) Then
@@ -1739,8 +1739,8 @@ Module HGM7200MainF
                     FrmMain.ToolStripProgressBar1.Value = (I * 100 \ Eventnum)
                     ' The high byte of the first word is the category, and the low byte is the
                     ' code passed to EventLogName.
-                    MB = (InData(0)) >> 8
-                    Select Case MB
+                    category = (InData(0)) >> 8
+                    Select Case category
                         Case 0
                             'ÐÂÔö×°Ôò
                             If InitValue(0) = "HGM9580" Then
@@ -1748,18 +1748,18 @@ Module HGM7200MainF
                             Else
                                 EventLog(j, 0) = Info(info_Text.开停机事件)
                             End If
-                            mstr = EventLogName(MB, InData(0) Mod 256)
+                            mstr = EventLogName(category, InData(0) Mod 256)
                         Case 1
                             EventLog(j, 0) = Info(info_Text.停机报警事件)
-                            mstr = EventLogName(MB, InData(0) Mod 256)
+                            mstr = EventLogName(category, InData(0) Mod 256)
                         Case 2
                             EventLog(j, 0) = Info(info_Text.跳闸停机报警)
-                            mstr = EventLogName(MB, InData(0) Mod 256)
+                            mstr = EventLogName(category, InData(0) Mod 256)
                         ' Category 3 gets a fixed label here, while the two branches below choose
                         ' it by model.
                         Case 3
                             EventLog(j, 0) = Info(info_Text.安全跳闸停机)
-                            mstr = EventLogName(MB, InData(0) Mod 256)
+                            mstr = EventLogName(category, InData(0) Mod 256)
                         Case 4
                             If (InitValue(0) = "HMC9510") Or (InitValue(0) = "HGM9520") Or (InitValue(0) = "HGM9530") Or (InitValue(0) = "HGM9540") Then
                                 EventLog(j, 0) = Info(info_Text.ECU报警停机)
@@ -1768,7 +1768,7 @@ Module HGM7200MainF
                                 mstr = " "
                             Else
                                 EventLog(j, 0) = " "
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
                             End If
 
                         Case 5
@@ -1777,11 +1777,11 @@ Module HGM7200MainF
                                 mstr = " "
                             Else
                                 EventLog(j, 0) = " "
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
                             End If
                         Case Else
                             EventLog(j, 0) = " "
-                            mstr = EventLogName(MB, InData(0) Mod 256)
+                            mstr = EventLogName(category, InData(0) Mod 256)
                     End Select
                     ' The first event without a name ends the list, and the later rows stay empty.
                     If Len(mstr) = 0 Then Exit For
@@ -1821,8 +1821,8 @@ Module HGM7200MainF
                             Exit Function
                         End If
                         FrmMain.ToolStripProgressBar1.Value = (I * 100 \ Eventnum)
-                        MB = (InData(0)) >> 8
-                        Select Case MB
+                        category = (InData(0)) >> 8
+                        Select Case category
                             Case 0
                                 'ÐÂÔö×°Ôò
                                 If InitValue(0) = "HGM9580" Then
@@ -1830,20 +1830,20 @@ Module HGM7200MainF
                                 Else
                                     EventLog(j, 0) = Info(info_Text.开停机事件)
                                 End If
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
                             Case 1
                                 EventLog(j, 0) = Info(info_Text.停机报警事件)
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
                             Case 2
                                 EventLog(j, 0) = Info(info_Text.跳闸停机报警)
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
                             Case 3
                                 If InitValue(0) = "HGM9560" Then
                                     EventLog(j, 0) = Info(info_Text.市电状态)
                                     mstr = EventMainName(InData(0) Mod 256)
                                 Else
                                     EventLog(j, 0) = Info(info_Text.跳闸报警2)
-                                    mstr = EventLogName(MB, InData(0) Mod 256)
+                                    mstr = EventLogName(category, InData(0) Mod 256)
                                 End If
                             Case 4
                                 If (InitValue(0) = "HMC9510") Or (InitValue(0) = "HGM9520") Or (InitValue(0) = "HGM9530") Or (InitValue(0) = "HGM9540") Then
@@ -1851,7 +1851,7 @@ Module HGM7200MainF
                                     mstr = " "
                                 Else
                                     EventLog(j, 0) = " "
-                                    mstr = EventLogName(MB, InData(0) Mod 256)
+                                    mstr = EventLogName(category, InData(0) Mod 256)
                                 End If
                             Case 5
                                 If (InitValue(0) = "HMC9510") Or (InitValue(0) = "HGM9520") Or (InitValue(0) = "HGM9530") Or (InitValue(0) = "HGM9540") Then
@@ -1859,11 +1859,11 @@ Module HGM7200MainF
                                     mstr = " "
                                 Else
                                     EventLog(j, 0) = " "
-                                    mstr = EventLogName(MB, InData(0) Mod 256)
+                                    mstr = EventLogName(category, InData(0) Mod 256)
                                 End If
                             Case Else
                                 EventLog(j, 0) = " "
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
                         End Select
                         If Len(mstr) = 0 Then Exit For
                         EventLog(j, 1) = mstr
@@ -1898,8 +1898,8 @@ Module HGM7200MainF
                             Exit Function
                         End If
                         FrmMain.ToolStripProgressBar1.Value = (I * 100 \ Eventnum)
-                        MB = (InData(0)) >> 8
-                        Select Case MB
+                        category = (InData(0)) >> 8
+                        Select Case category
                             Case 0
                                 'ÐÂÔö×°Ôò
                                 If InitValue(0) = "HGM9580" Then
@@ -1907,20 +1907,20 @@ Module HGM7200MainF
                                 Else
                                     EventLog(j, 0) = Info(info_Text.开停机事件)
                                 End If
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
                             Case 1
                                 EventLog(j, 0) = Info(info_Text.停机报警事件)
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
                             Case 2
                                 EventLog(j, 0) = Info(info_Text.跳闸停机报警)
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
                             Case 3
                                 If InitValue(0) = "HGM9560" Then
                                     EventLog(j, 0) = Info(info_Text.市电状态)
                                     mstr = EventMainName(InData(0) Mod 256)
                                 Else
                                     EventLog(j, 0) = Info(info_Text.跳闸报警2)
-                                    mstr = EventLogName(MB, InData(0) Mod 256)
+                                    mstr = EventLogName(category, InData(0) Mod 256)
                                 End If
                             Case 4
                                 If (InitValue(0) = "HMC9510") Or (InitValue(0) = "HGM9520") Or (InitValue(0) = "HGM9530") Or (InitValue(0) = "HGM9540") Then
@@ -1928,7 +1928,7 @@ Module HGM7200MainF
                                     mstr = " "
                                 Else
                                     EventLog(j, 0) = " "
-                                    mstr = EventLogName(MB, InData(0) Mod 256)
+                                    mstr = EventLogName(category, InData(0) Mod 256)
                                 End If
                             Case 5
                                 If (InitValue(0) = "HMC9510") Or (InitValue(0) = "HGM9520") Or (InitValue(0) = "HGM9530") Or (InitValue(0) = "HGM9540") Then
@@ -1936,11 +1936,11 @@ Module HGM7200MainF
                                     mstr = " "
                                 Else
                                     EventLog(j, 0) = " "
-                                    mstr = EventLogName(MB, InData(0) Mod 256)
+                                    mstr = EventLogName(category, InData(0) Mod 256)
                                 End If
                             Case Else
                                 EventLog(j, 0) = " "
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
                         End Select
                         If Len(mstr) = 0 Then Exit For
                         EventLog(j, 1) = mstr
@@ -1974,8 +1974,8 @@ Module HGM7200MainF
                             Exit Function
                         End If
                         FrmMain.ToolStripProgressBar1.Value = (I * 100 \ Eventnum)
-                        MB = (InData(0)) >> 8
-                        Select Case MB
+                        category = (InData(0)) >> 8
+                        Select Case category
                             Case 0
                                 'ÐÂÔö×°Ôò
                                 If InitValue(0) = "HGM9580" Then
@@ -1983,20 +1983,20 @@ Module HGM7200MainF
                                 Else
                                     EventLog(j, 0) = Info(info_Text.开停机事件)
                                 End If
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
                             Case 1
                                 EventLog(j, 0) = Info(info_Text.停机报警事件)
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
                             Case 2
                                 EventLog(j, 0) = Info(info_Text.跳闸停机报警)
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
                             Case 3
                                 If InitValue(0) = "HGM9560" Then
                                     EventLog(j, 0) = Info(info_Text.市电状态)
                                     mstr = EventMainName(InData(0) Mod 256)
                                 Else
                                     EventLog(j, 0) = Info(info_Text.跳闸报警2)
-                                    mstr = EventLogName(MB, InData(0) Mod 256)
+                                    mstr = EventLogName(category, InData(0) Mod 256)
                                 End If
                             Case 4
                                 If (InitValue(0) = "HMC9510") Or (InitValue(0) = "HGM9520") Or (InitValue(0) = "HGM9530") Or (InitValue(0) = "HGM9540") Then
@@ -2004,7 +2004,7 @@ Module HGM7200MainF
                                     mstr = " "
                                 Else
                                     EventLog(j, 0) = " "
-                                    mstr = EventLogName(MB, InData(0) Mod 256)
+                                    mstr = EventLogName(category, InData(0) Mod 256)
                                 End If
                             Case 5
                                 If (InitValue(0) = "HMC9510") Or (InitValue(0) = "HGM9520") Or (InitValue(0) = "HGM9530") Or (InitValue(0) = "HGM9540") Then
@@ -2012,11 +2012,11 @@ Module HGM7200MainF
                                     mstr = " "
                                 Else
                                     EventLog(j, 0) = " "
-                                    mstr = EventLogName(MB, InData(0) Mod 256)
+                                    mstr = EventLogName(category, InData(0) Mod 256)
                                 End If
                             Case Else
                                 EventLog(j, 0) = " "
-                                mstr = EventLogName(MB, InData(0) Mod 256)
+                                mstr = EventLogName(category, InData(0) Mod 256)
 
                         End Select
                         If Len(mstr) = 0 Then Exit For
@@ -2066,7 +2066,7 @@ Module HGM7200MainF
         FrmMain.ToolStripProgressBar1.Visible = True
 
         Dim mstr As String
-        Dim MB As Byte
+        Dim category As Byte
         Dim I As Byte
         Dim J As Byte
         ' Eventnum and RealNum are Byte, so a count above 255 throws on conversion, and there is
@@ -2089,8 +2089,8 @@ Module HGM7200MainF
                     Exit Function
                 End If
                 FrmMain.ToolStripProgressBar1.Value = (I * 100 \ Eventnum)
-                MB = (InData(0)) >> 8
-                Select Case MB
+                category = (InData(0)) >> 8
+                Select Case category
                     Case 0
                         EventLog(J, 0) = Info(info_Text.开停机事件)
                     Case 1
@@ -2100,7 +2100,7 @@ Module HGM7200MainF
                     Case Else
                         EventLog(J, 0) = " "
                 End Select
-                mstr = EventLogName(MB, InData(0) Mod 256)
+                mstr = EventLogName(category, InData(0) Mod 256)
                 If Len(mstr) = 0 Then Exit For
                 EventLog(J, 1) = mstr
                 ' Unlike ReadEventlog, the year is not cut to two digits here.
@@ -2167,8 +2167,8 @@ Module HGM7200MainF
                         Exit Function
                     End If
                     FrmMain.ToolStripProgressBar1.Value = (I * 100 \ Eventnum)
-                    MB = (InData(0)) >> 8
-                    Select Case MB
+                    category = (InData(0)) >> 8
+                    Select Case category
                         Case 0
                             EventLog(J, 0) = Info(info_Text.开停机事件)
                         Case 1
@@ -2178,7 +2178,7 @@ Module HGM7200MainF
                         Case Else
                             EventLog(J, 0) = " "
                     End Select
-                    mstr = EventLogName(MB, InData(0) Mod 256)
+                    mstr = EventLogName(category, InData(0) Mod 256)
                     If Len(mstr) = 0 Then Exit For
                     EventLog(J, 1) = mstr
                     EventLog(J, 2) = "20" & Format((InData(1)) >> 8, "00") & "-" & Format((InData(1) Mod 256), "00") & "-" & Format((InData(2)) >> 8, "00")
@@ -2239,8 +2239,8 @@ Module HGM7200MainF
                         Exit Function
                     End If
                     FrmMain.ToolStripProgressBar1.Value = (I * 100 \ Eventnum)
-                    MB = (InData(0)) >> 8
-                    Select Case MB
+                    category = (InData(0)) >> 8
+                    Select Case category
                         Case 0
                             EventLog(J, 0) = Info(info_Text.开停机事件)
                         Case 1
@@ -2250,7 +2250,7 @@ Module HGM7200MainF
                         Case Else
                             EventLog(J, 0) = " "
                     End Select
-                    mstr = EventLogName(MB, InData(0) Mod 256)
+                    mstr = EventLogName(category, InData(0) Mod 256)
                     If Len(mstr) = 0 Then Exit For
                     EventLog(J, 1) = mstr
                     EventLog(J, 2) = "20" & Format((InData(1)) >> 8, "00") & "-" & Format((InData(1) Mod 256), "00") & "-" & Format((InData(2)) >> 8, "00")
@@ -2310,8 +2310,8 @@ Module HGM7200MainF
                         Exit Function
                     End If
                     FrmMain.ToolStripProgressBar1.Value = (I * 100 \ Eventnum)
-                    MB = (InData(0)) >> 8
-                    Select Case MB
+                    category = (InData(0)) >> 8
+                    Select Case category
                         Case 0
                             EventLog(J, 0) = Info(info_Text.开停机事件)
                         Case 1
@@ -2321,7 +2321,7 @@ Module HGM7200MainF
                         Case Else
                             EventLog(J, 0) = " "
                     End Select
-                    mstr = EventLogName(MB, InData(0) Mod 256)
+                    mstr = EventLogName(category, InData(0) Mod 256)
                     If Len(mstr) = 0 Then Exit For
                     EventLog(J, 1) = mstr
                     EventLog(J, 2) = "20" & Format((InData(1)) >> 8, "00") & "-" & Format((InData(1) Mod 256), "00") & "-" & Format((InData(2)) >> 8, "00")
