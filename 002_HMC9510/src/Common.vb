@@ -1665,35 +1665,35 @@ L3:     If ReadWriteZiKu = False Then
     ''' </summary>
     Public Sub WriteZiKu(ByVal DataGridstr As String, Optional ByVal LabelStr As Boolean = False)
         Dim Char1 As String
-        Dim Num As Integer = 1
-        Dim i11488 As Integer = 0  '计算个数  新旧芯片总共22字节   旧得22字节  新得13个汉字
-        Dim q As Integer
+        Dim charIndex As Integer = 1
+        Dim usedBytes As Integer = 0  '计算个数  新旧芯片总共22字节   旧得22字节  新得13个汉字
+        Dim pos As Integer
         If WorkMain.PD_ZK_NewMethod() Then
-            q = 1
+            pos = 1
             Do
-                If Len(DataGridstr) < Num Then
+                If Len(DataGridstr) < charIndex Then
                     Char1 = " "
                 Else
-                    Char1 = Mid(DataGridstr, Num, 1)
-                    Num = Num + 1
+                    Char1 = Mid(DataGridstr, charIndex, 1)
+                    charIndex = charIndex + 1
                 End If
                 ' Stops once 22 bytes are used, whatever is left of the text.
-                If i11488 >= 22 Then
+                If usedBytes >= 22 Then
                     Exit Do
                 End If
                 ' Non-ASCII characters below &HF0 (&HF7 with the old method), and those whose Asc
                 ' is &H80, count as one byte and are not added to the font.
                 If Asc(Char1) < 0 Or AscW(Char1) >= 128 Then
                     If Asc(Char1) = &H80 Or AscW(Char1) < &HF0 Then '繁体含有半个汉字&H80  
-                        i11488 = i11488 + 1
+                        usedBytes = usedBytes + 1
                     Else
-                        q += 1
+                        pos += 1
                         '添加控制不换行的符号  20130713
-                        If i11488 = 21 Then '最后字节为空时 直接给汉字
+                        If usedBytes = 21 Then '最后字节为空时 直接给汉字
                             Char1 = " "
-                            i11488 += 1
+                            usedBytes += 1
                         Else
-                            i11488 = i11488 + 2 '每个汉字2字节
+                            usedBytes = usedBytes + 2 '每个汉字2字节
                             If InStr(ZK_Info.FixZk_Str, Char1) = 0 And InStr(ZK_Info.NewZK_Str, Char1) = 0 Then
                                 ZK_Info.NewZK_Str &= Char1 ' 先存储新汉字的个数
                                 ' Unicode is stored as four hex digits zero-padded by adding
@@ -1707,7 +1707,7 @@ L3:     If ReadWriteZiKu = False Then
                         End If
                     End If
                 Else
-                    i11488 = i11488 + 1
+                    usedBytes = usedBytes + 1
                 End If
                 '移位的功能在if的前面
                 If LabelStr = False Then
@@ -1724,31 +1724,31 @@ L3:     If ReadWriteZiKu = False Then
                         MenuString &= Hex(Asc(Char1))
                     End If
                 End If
-                q += 1
-            Loop Until q > 22
+                pos += 1
+            Loop Until pos > 22
         Else
-            Dim q1 As Integer = 1
+            Dim oldPos As Integer = 1
             Do
-                If Len(DataGridstr) < Num Then
+                If Len(DataGridstr) < charIndex Then
                     Char1 = " "
                 Else
-                    Char1 = Mid(DataGridstr, Num, 1)
-                    Num = Num + 1
+                    Char1 = Mid(DataGridstr, charIndex, 1)
+                    charIndex = charIndex + 1
                 End If
-                If i11488 >= 22 Then
+                If usedBytes >= 22 Then
                     Exit Do
                 End If
                 If Asc(Char1) < 0 Or AscW(Char1) >= 128 Then
                     If Asc(Char1) = &H80 Or AscW(Char1) < &HF7 Then '繁体含有半个汉字&H80  
-                        i11488 = i11488 + 1
+                        usedBytes = usedBytes + 1
                     Else
-                        q1 += 1
+                        oldPos += 1
                         '添加控制不换行的符号  20130713
-                        If i11488 = 21 Then '最后字节为空时 直接给汉字
+                        If usedBytes = 21 Then '最后字节为空时 直接给汉字
                             Char1 = " "
-                            i11488 += 1
+                            usedBytes += 1
                         Else
-                            i11488 = i11488 + 2 '每个汉字2字节
+                            usedBytes = usedBytes + 2 '每个汉字2字节
                             If InStr(StrWord, Char1) = 0 And InStr(OtherStrWord, Char1) = 0 Then
                                 If LabelStr = False Then
                                     OtherStrWord &= Char1 ' 先存储新汉字的个数
@@ -1770,7 +1770,7 @@ L3:     If ReadWriteZiKu = False Then
                         End If
                     End If
                 Else
-                    i11488 = i11488 + 1
+                    usedBytes = usedBytes + 1
                 End If
                 '移位的功能在if的前面
                 If LabelStr = False Then
@@ -1785,8 +1785,8 @@ L3:     If ReadWriteZiKu = False Then
                         MenuString &= Hex(Asc(Char1))
                     End If
                 End If
-                q1 += 1
-            Loop Until q1 > 22
+                oldPos += 1
+            Loop Until oldPos > 22
         End If
 
     End Sub
