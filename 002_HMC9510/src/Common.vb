@@ -1910,18 +1910,18 @@ L3:     If ReadWriteZiKu = False Then
 
     Public Sub SetCombobox_DroplistWidth(ByVal Com As ComboBox)
         Dim c, iWidth As Int16
-        Dim w1 As Int32
+        Dim scrollWidth As Int32
         iWidth = Com.DropDownWidth
         c = 0
-        Dim f1 As Font = Com.Font
-        Dim g1 As Graphics = Com.CreateGraphics()
+        Dim itemFont As Font = Com.Font
+        Dim g As Graphics = Com.CreateGraphics()
         ' The scrollbar width is added only when the list is long enough to scroll.
-        w1 = IIf(Com.Items.Count > Com.MaxDropDownItems, SystemInformation.VerticalScrollBarWidth, 0)
+        scrollWidth = IIf(Com.Items.Count > Com.MaxDropDownItems, SystemInformation.VerticalScrollBarWidth, 0)
         Try
             For Each s As String In Com.Items
 
                 If Not s Is Nothing Then
-                    c = CInt(g1.MeasureString(s.ToString.Trim(), f1).Width + w1)
+                    c = CInt(g.MeasureString(s.ToString.Trim(), itemFont).Width + scrollWidth)
                     If iWidth < c Then iWidth = c
                 End If
             Next
@@ -1931,7 +1931,7 @@ L3:     If ReadWriteZiKu = False Then
             ' applied.
             Com.DropDownWidth = iWidth
         End Try
-        g1.Dispose()
+        g.Dispose()
     End Sub
     ''' <summary>
     ''' Every branch that replaces the object calls SetMonitoringControl, so the object is always
@@ -1957,17 +1957,17 @@ L3:     If ReadWriteZiKu = False Then
     End Sub
 
     ''' <summary>
-    ''' Waits num milliseconds (10,000 ticks each) while pumping messages, so UI events run during
+    ''' Waits ms milliseconds (10,000 ticks each) while pumping messages, so UI events run during
     ''' the wait.
     ''' </summary>
-    Public Sub DelayTime(ByVal num As Long)
-        Dim a1 As DateTime
-        Dim b1 As DateTime
-        a1 = System.DateTime.Now
+    Public Sub DelayTime(ByVal ms As Long)
+        Dim startTime As DateTime
+        Dim current As DateTime
+        startTime = System.DateTime.Now
         Do
             My.Application.DoEvents()
-            b1 = System.DateTime.Now
-        Loop While (b1.Ticks - a1.Ticks < num * 10000)
+            current = System.DateTime.Now
+        Loop While (current.Ticks - startTime.Ticks < ms * 10000)
     End Sub
 
     '读取模块型号之类的信息
@@ -2290,29 +2290,29 @@ L1:             Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("CloudStartiGM
         readzkList.Clear() '每次进行校验时，清除上一次残存的值
         bzzkList.Clear()
         Dim i As Integer
-        Dim s11, s12 As String
-        Dim s1 As String = ""
+        Dim glyphHex, lastFive As String
+        Dim allHex As String = ""
         ' With five or more new glyphs, only the last five are compared. Each glyph is 72 bytes;
         ' the length argument counts hex characters, hence * 2. Example: 3 glyphs read 216 bytes
         ' from the start of the area.
         If ZK_Info.NewZK_Num < 5 Then
             '小于5个字的时候直接操作
             For i = 1 To ZK_Info.NewZK_Num
-                s11 = WriteWordAndStr.GetZiku(AscW(Mid(ZK_Info.NewZK_Str, i, 1)))
-                s1 = s1 & s11
+                glyphHex = WriteWordAndStr.GetZiku(AscW(Mid(ZK_Info.NewZK_Str, i, 1)))
+                allHex = allHex & glyphHex
             Next
-            For i = 1 To Len(s1) / 2
-                bzzkList.Add(CByte("&H" & Mid(s1, (i - 1) * 2 + 1, 2)))
+            For i = 1 To Len(allHex) / 2
+                bzzkList.Add(CByte("&H" & Mid(allHex, (i - 1) * 2 + 1, 2)))
             Next
             If Not ReadWriteZiKu(0, &HB, Mod_ComProtocol.HGM9500_Chinese_Addr, ZK_Info.NewZK_Num * 72 * 2) Then Return 0 '0410 20121010写得点阵一直不对
         Else
-            s12 = Right(ZK_Info.NewZK_Str, 5)
+            lastFive = Right(ZK_Info.NewZK_Str, 5)
             For i = 1 To 5
-                s11 = WriteWordAndStr.GetZiku(AscW(Mid(s12, i, 1)))
-                s1 = s1 & s11
+                glyphHex = WriteWordAndStr.GetZiku(AscW(Mid(lastFive, i, 1)))
+                allHex = allHex & glyphHex
             Next
-            For i = 1 To Len(s1) / 2
-                bzzkList.Add(CByte("&H" & Mid(s1, (i - 1) * 2 + 1, 2)))
+            For i = 1 To Len(allHex) / 2
+                bzzkList.Add(CByte("&H" & Mid(allHex, (i - 1) * 2 + 1, 2)))
             Next
             ' The last five glyphs start (NewZK_Num - 5) * 72 bytes into the area. 720 hex
             ' characters are 360 bytes, which is five glyphs.
