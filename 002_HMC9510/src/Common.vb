@@ -1197,8 +1197,8 @@ L3:     If ReadWriteZiKu = False Then
     End Function
 
     '根据数据的bit1位来显示按钮状态
-    Public Sub DigitalDisplayN(ByRef Pbox As PictureBox, ByVal Bit As UInt16, ByVal bit1 As UInt16)
-        If BitDataN(Bit, bit1) = True Then
+    Public Sub DigitalDisplayN(ByRef Pbox As PictureBox, ByVal wordIndex As UInt16, ByVal bit As UInt16)
+        If BitDataN(wordIndex, bit) = True Then
             Pbox.Image = My.Resources.开关_合
         Else
             Pbox.Image = My.Resources.开关_断
@@ -1225,36 +1225,36 @@ L3:     If ReadWriteZiKu = False Then
         End If
     End Function
 
-    Public Sub LedDisplayN(ByRef Pbox As PictureBox, ByVal Bit As UInt16, ByVal bit1 As UInt16)
+    Public Sub LedDisplayN(ByRef Pbox As PictureBox, ByVal wordIndex As UInt16, ByVal bit As UInt16)
         '显示绿色指示灯
-        If BitDataN(Bit, bit1) = True Then
+        If BitDataN(wordIndex, bit) = True Then
             Pbox.Image = My.Resources.LED亮
         Else
             Pbox.Image = My.Resources.Green_Ulight
         End If
     End Sub
     '20210901 黑灯
-    Public Sub LedDisplayN2(ByRef Pbox As PictureBox, ByVal Bit As UInt16, ByVal bit1 As UInt16)
-        If BitDataN(Bit, bit1) = True Then
+    Public Sub LedDisplayN2(ByRef Pbox As PictureBox, ByVal wordIndex As UInt16, ByVal bit As UInt16)
+        If BitDataN(wordIndex, bit) = True Then
             Pbox.Image = My.Resources.BlackL
         Else
             Pbox.Image = My.Resources.ULightBlack
         End If
     End Sub
 
-    Public Sub LedDisplayN1(ByRef Pbox As PictureBox, ByVal Bit As UInt16, ByVal bit1 As UInt16)
+    Public Sub LedDisplayN1(ByRef Pbox As PictureBox, ByVal wordIndex As UInt16, ByVal bit As UInt16)
         '显示灯
-        If BitDataN(Bit, bit1) = True Then
+        If BitDataN(wordIndex, bit) = True Then
             Pbox.Image = My.Resources.LED亮
         Else
             Pbox.Image = My.Resources.ULight
         End If
     End Sub
 
-    '按照16位数据中的某一位（D1）的值来返回真或假
-    Public Function BitDataN(ByVal D As UInt16, ByVal d1 As UInt16) As Boolean
-        ' Unlike BitState, d1 is the plain bit 0–15 of word D, with no byte swap.
-        Return IIf(((BitData(D) >> (d1 And 15)) And 1) = 1, True, False)
+    '按照16位数据中的某一位（bit）的值来返回真或假
+    Public Function BitDataN(ByVal wordIndex As UInt16, ByVal bit As UInt16) As Boolean
+        ' Unlike BitState, bit is the plain bit 0–15 of word wordIndex, with no byte swap.
+        Return IIf(((BitData(wordIndex) >> (bit And 15)) And 1) = 1, True, False)
     End Function
 
 
