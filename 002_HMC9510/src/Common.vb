@@ -930,21 +930,18 @@ L1:     If ReadWriteData = False Then
         ' characters per byte. DataLeng and pos count hex characters, and the device address
         ' advances by pos / 2 bytes.
         Dim buf(0) As Byte
-        Dim len As UInt16 = 0, ReadDataLeng As UInt16 = 0, BufByteNum As UInt16 = 0
+        Dim ReadDataLeng As UInt16 = 0
         Dim pos As UInt32 = 0
-        Dim i As UInt16 = 0, index As UInt16
+        Dim i As UInt16 = 0
         Dim readCmd(9) As Byte '用于保存读数据时的命令
         Dim ReadCouter1 As Byte = 3
-        Dim ReadCouter2 As Byte = 3
         Dim DataLength As UInt16
-        Dim DataLeng1 As Int32
         ' Returns False at once when not on USB. Com_Hold is not touched on that path.
         If USB_Com = False Then Exit Function 'usb未连接时不允许写字库
         On Error GoTo L3
         NorleNix.Common.Com_Hold = True
         '20201130 数据都在缓存区，需要比较的话，USB发送的命令和读回来的命令是不一致的，所以发送的值和读回来的值比较的话，需要清空缓存的数据。
         '目前清空中文和英文缓存的数值
-        DataLeng1 = DataLeng
         Do
             ReadCouter1 = 3
             If ComCmd.WritePicture Then
