@@ -255,29 +255,29 @@ Module Common
             FrmMain.ToolStripProgressBar1.Value = 5
         End If
 
-        ' Num shortens the block at 2500. Example: model code 9610 reads 120 words. Code 9510 with
+        ' skipWords shortens the block at 2500. Example: model code 9610 reads 120 words. Code 9510 with
         ' RealTimeData(171) from 1 to 63 reads 105. Code 9510 with 0 or above 63 reads 195, the
         ' full slot.
-        Dim Num As Int16 = 0
+        Dim skipWords As Int16 = 0
         If RealTimeData(170) = 9610 Or RealTimeData(170) = 9620 Or RealTimeData(170) = 9560 Or RealTimeData(170) = 9311 Or RealTimeData(170) = 9321 _
             Or RealTimeData(170) = 9530 Or RealTimeData(170) = 9540 Then
-            Num = 75
+            skipWords = 75
         ElseIf RealTimeData(170) = 9510 Then
             If RealTimeData(171) > 63 Or RealTimeData(171) = 0 Then
-                Num = 0
+                skipWords = 0
             Else
-                Num = 90
+                skipWords = 90
             End If
         ElseIf RealTimeData(170) = 9520 Then
             If RealTimeData(171) > 63 Or RealTimeData(171) = 0 Then
-                Num = 0
+                skipWords = 0
             Else
-                Num = 75
+                skipWords = 75
             End If
         Else
-            Num = 90
+            skipWords = 90
         End If
-        If ReadWriteData(ModAddr, 3, 2500, 195 - Num, 0) = False Then Exit Function '控制输出配置  
+        If ReadWriteData(ModAddr, 3, 2500, 195 - skipWords, 0) = False Then Exit Function '控制输出配置  
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 70
         Else
@@ -644,10 +644,10 @@ Module Common
                 If ByteNum = 0 Then Exit Function '不需要接收
                 '等待一定字节的数据 超过规定时间放弃操作
                 '读到数据则进行数据处理
-                Dim buf1() As Byte '记录第一次的数据
-                ' The request frame is kept in buf1 because the cloud path sends it after buf has
+                Dim request() As Byte '记录第一次的数据
+                ' The request frame is kept in request because the cloud path sends it after buf has
                 ' been resized for the reply.
-                buf1 = buf
+                request = buf
                 ReDim buf(ByteNum - 1)
                 NorleNix.Common.Tmr_Rxd_Flag = False
                 '----------------------------
@@ -716,7 +716,7 @@ Module Common
                     Case NorleNix.Common._ComType.Com_CLOUD
                         ' Both flags are cleared after the request is handed to the cloud module.
                         ' The loop below waits for the return flag or the timeout.
-                        NorleNix.Mod_HTTP.Request_CloudData(buf1, NorleNix.Common.TCPYzCode)
+                        NorleNix.Mod_HTTP.Request_CloudData(request, NorleNix.Common.TCPYzCode)
                         NorleNix.Mod_HTTP.Cloud_RetrunData.ReadData_SuccessFlag = False
                         NorleNix.Mod_HTTP.Cloud_RetrunData.Retrun_SuccessFlag = False
                         While Not NorleNix.Common.Tmr_Rxd_Flag
@@ -1256,15 +1256,15 @@ L3:     If ReadWriteZiKu = False Then
 
 
     ''' <summary>
-    ''' For num 0 only language values 0, 1 and 2 give text. Any other language, or a Num1 without a
+    ''' For group 0 only language values 0, 1 and 2 give text. Any other language, or a code without a
     ''' case, returns "".
     ''' </summary>
-    Public Function EventLogName(ByVal num As Byte, ByVal Num1 As Byte) As String
+    Public Function EventLogName(ByVal group As Byte, ByVal code As Byte) As String
         EventLogName = ""
-        Select Case num
+        Select Case group
             Case 0
                 If InitValue(1) = 0 Then
-                    Select Case Num1
+                    Select Case code
                         Case 0 : EventLogName = "手动开机"
                         Case 1 : EventLogName = "手动停机"
                         Case 2 : EventLogName = "自动停机"
@@ -1283,7 +1283,7 @@ L3:     If ReadWriteZiKu = False Then
                         Case 22 : EventLogName = "模块上电"
                     End Select
                 ElseIf InitValue(1) = 2 Then
-                    Select Case Num1
+                    Select Case code
                         Case 0 : EventLogName = "手動開機"
                         Case 1 : EventLogName = "手動停機"
                         Case 2 : EventLogName = "自動停機"
@@ -1302,7 +1302,7 @@ L3:     If ReadWriteZiKu = False Then
                         Case 22 : EventLogName = "模塊上電"
                     End Select
                 ElseIf InitValue(1) = 1 Then
-                    Select Case Num1
+                    Select Case code
                         Case 0 : EventLogName = "Manual Start"
                         Case 1 : EventLogName = "Manual Stop"
                         Case 2 : EventLogName = "Auto Stop"
@@ -1323,26 +1323,26 @@ L3:     If ReadWriteZiKu = False Then
                 End If
             Case 1, 3
                 '422报警信息
-                If Num1 >= 200 Then
-                    ' Codes from 200 up map to actions from 800. Example: Num1 = 205 gives
-                    ' GetActionName(805), and Num1 = 5 gives &H15.
-                    EventLogName = GetActionName(800 + (Num1 - 200))
+                If code >= 200 Then
+                    ' Codes from 200 up map to actions from 800. Example: code = 205 gives
+                    ' GetActionName(805), and code = 5 gives &H15.
+                    EventLogName = GetActionName(800 + (code - 200))
                 Else
-                    EventLogName = GetActionName(&H10 + Num1)
+                    EventLogName = GetActionName(&H10 + code)
                 End If
             Case 2
-                EventLogName = GetActionName(&HC0 + Num1)
+                EventLogName = GetActionName(&HC0 + code)
             Case Else
                 ' A single space, not "", for unknown event groups.
                 EventLogName = " "
         End Select
     End Function
 
-    Public Function EventMainName(ByVal Num1 As Byte) As String
+    Public Function EventMainName(ByVal code As Byte) As String
         EventMainName = ""
 
         If InitValue(1) = 0 Then
-            Select Case Num1
+            Select Case code
                 Case 0 : EventMainName = "市电正常"
                 Case 1 : EventMainName = "市电异常"
                 Case 2 : EventMainName = "市电过频"
@@ -1357,7 +1357,7 @@ L3:     If ReadWriteZiKu = False Then
                 Case 11 : EventMainName = "市电矢量漂移"
             End Select
         ElseIf InitValue(1) = 2 Then
-            Select Case Num1
+            Select Case code
                 Case 0 : EventMainName = "市電正常"
                 Case 1 : EventMainName = "市電异常"
                 Case 2 : EventMainName = "市電過頻"
@@ -1372,7 +1372,7 @@ L3:     If ReadWriteZiKu = False Then
                 Case 11 : EventMainName = "市電矢量漂移"
             End Select
         ElseIf InitValue(1) = 1 Then
-            Select Case Num1
+            Select Case code
                 Case 0 : EventMainName = "Mains OK"
                 Case 1 : EventMainName = "Mains Abnormal"
                 Case 2 : EventMainName = "Mains Over Freq"
@@ -1553,32 +1553,32 @@ L3:     If ReadWriteZiKu = False Then
     ''' 0.5s".
     ''' </summary>
     Public Function DisTime(ByVal Sec As UInt32, Optional ByVal multiple As Decimal = 1) As String
-        Dim temp As Decimal = multiple * Sec
-        If temp < 60 Then
-            Return temp & "s"
-        ElseIf temp < 3600 Then
-            If temp Mod 60 = 0 Then
-                Return Convert.ToInt64(Int(temp)) \ 60 & "min "
+        Dim total As Decimal = multiple * Sec
+        If total < 60 Then
+            Return total & "s"
+        ElseIf total < 3600 Then
+            If total Mod 60 = 0 Then
+                Return Convert.ToInt64(Int(total)) \ 60 & "min "
             Else
-                Return Convert.ToInt64(Int(temp)) \ 60 & "min " & temp Mod 60 & "s"
+                Return Convert.ToInt64(Int(total)) \ 60 & "min " & total Mod 60 & "s"
             End If
-        ElseIf temp < 86400 Then
+        ElseIf total < 86400 Then
             ' Zero minutes are left out when hours are shown. Example: 3605 gives "1h 5s".
-            If (Convert.ToInt64(Int(temp Mod 3600))) \ 60 = 0 Then
-                If (temp Mod 3600) Mod 60 = 0 Then
-                    Return Convert.ToInt64(Int(temp)) \ 3600 & "h "
+            If (Convert.ToInt64(Int(total Mod 3600))) \ 60 = 0 Then
+                If (total Mod 3600) Mod 60 = 0 Then
+                    Return Convert.ToInt64(Int(total)) \ 3600 & "h "
                 Else
-                    Return Convert.ToInt64(Int(temp)) \ 3600 & "h " & (temp Mod 3600) Mod 60 & "s"
+                    Return Convert.ToInt64(Int(total)) \ 3600 & "h " & (total Mod 3600) Mod 60 & "s"
                 End If
             Else
-                If (temp Mod 3600) Mod 60 = 0 Then
-                    Return Convert.ToInt64(Int(temp)) \ 3600 & "h " & (Convert.ToInt64(Int(temp Mod 3600))) \ 60 & "min "
+                If (total Mod 3600) Mod 60 = 0 Then
+                    Return Convert.ToInt64(Int(total)) \ 3600 & "h " & (Convert.ToInt64(Int(total Mod 3600))) \ 60 & "min "
                 Else
-                    Return Convert.ToInt64(Int(temp)) \ 3600 & "h " & (Convert.ToInt64(Int(temp Mod 3600))) \ 60 & "min " & (temp Mod 3600) Mod 60 & "s"
+                    Return Convert.ToInt64(Int(total)) \ 3600 & "h " & (Convert.ToInt64(Int(total Mod 3600))) \ 60 & "min " & (total Mod 3600) Mod 60 & "s"
                 End If
             End If
         Else
-            Return Convert.ToInt64(Int(temp)) \ 86400 & "d " & ((Convert.ToInt64(Int((temp Mod 86400)))) \ 3600) & "h " & (Convert.ToInt64(Int(((temp Mod 86400) Mod 3600)))) \ 60 & "min " & ((temp Mod 86400) Mod 3600) Mod 60 & "s"
+            Return Convert.ToInt64(Int(total)) \ 86400 & "d " & ((Convert.ToInt64(Int((total Mod 86400)))) \ 3600) & "h " & (Convert.ToInt64(Int(((total Mod 86400) Mod 3600)))) \ 60 & "min " & ((total Mod 86400) Mod 3600) Mod 60 & "s"
         End If
     End Function
 
@@ -1992,19 +1992,19 @@ L3:     If ReadWriteZiKu = False Then
                 m = m & Chr(InData(i) >> 8)   '高8位
             Next
             ' For some names, register 15 picks between two model names.
-            Dim aa As UInt16 = InData(15)
+            Dim variantValue As UInt16 = InData(15)
 
             m = Trim(m)
             NorleNix.Common.CurrentDiffName = m
             Select Case Trim(m)
                 Case "HGM9500N"
-                    If aa = 20 Then
+                    If variantValue = 20 Then
                         CurrentMonitorModuleName = "HGM9520N"
                     Else
                         CurrentMonitorModuleName = "HGM9510N"
                     End If
                 Case "HGM9400N"
-                    If aa = 0 Then
+                    If variantValue = 0 Then
                         CurrentMonitorModuleName = "HGM9420N/LT"
                     Else
                         CurrentMonitorModuleName = "HGM9410N/LT"
@@ -2020,37 +2020,37 @@ L3:     If ReadWriteZiKu = False Then
                 Case "HGM7120N"
                     CurrentMonitorModuleName = "HGM7120N"
                 Case "HGM6100N"
-                    If aa = 10 Then
+                    If variantValue = 10 Then
                         CurrentMonitorModuleName = "HGM6120N/NC"
                     Else
                         CurrentMonitorModuleName = "HGM6110N/NC"
                     End If
                 Case "HGM6100CAN"
-                    If aa = 10 Then
+                    If variantValue = 10 Then
                         CurrentMonitorModuleName = "HGM6120CAN"
                     Else
                         CurrentMonitorModuleName = "HGM6110CAN"
                     End If
                 Case "HGM6100N-4G"
-                    If aa = 10 Then
+                    If variantValue = 10 Then
                         CurrentMonitorModuleName = "HGM6120N/CAN-4G"
                     Else
                         CurrentMonitorModuleName = "HGM6110N/CAN-4G"
                     End If
                 Case "HGM6100LT"
-                    If aa = 10 Then
+                    If variantValue = 10 Then
                         CurrentMonitorModuleName = "HGM6120LT"
                     Else
                         CurrentMonitorModuleName = "HGM6110LT"
                     End If
                 Case "HGM6100Z"
-                    If aa = 10 Then
+                    If variantValue = 10 Then
                         CurrentMonitorModuleName = "HGM6120Z"
                     Else
                         CurrentMonitorModuleName = "HGM6110Z"
                     End If
                 Case "HGM400N"
-                    If aa = 20 Then
+                    If variantValue = 20 Then
                         CurrentMonitorModuleName = "HGM420N"
                     Else
                         CurrentMonitorModuleName = "HGM410N"
@@ -2060,7 +2060,7 @@ L3:     If ReadWriteZiKu = False Then
                 Case "HGM1790CAN"
                     CurrentMonitorModuleName = "HGM1790CAN"
                 Case "HGM4000N"
-                    If aa = 20 Then
+                    If variantValue = 20 Then
                         CurrentMonitorModuleName = "HGM4020N/NC/CAN"
                     Else
                         CurrentMonitorModuleName = "HGM4010N/NC/CAN"
@@ -2077,7 +2077,7 @@ L3:     If ReadWriteZiKu = False Then
                     CurrentMonitorModuleName = "HGM7220N"
                     '20170107 锅炉板
                 Case "HGM9500N-CHP"
-                    If aa = 20 Then
+                    If variantValue = 20 Then
                         CurrentMonitorModuleName = "HGM9520N-CHP"
                     Else
                         CurrentMonitorModuleName = "HGM9510N-CHP"
@@ -2142,7 +2142,7 @@ L3:     If ReadWriteZiKu = False Then
                 m = m & Chr(NorleNix.Common.InDataShow(i) And 255)
                 m = m & Chr(NorleNix.Common.InDataShow(i) >> 8)   '高8位
             Next
-            Dim aa As UInt16 = NorleNix.Common.InDataShow(15)
+            Dim variantValue As UInt16 = NorleNix.Common.InDataShow(15)
 
             m = Trim(m)
             NorleNix.Common.CurrentDiffName = m
@@ -2190,7 +2190,7 @@ L3:     If ReadWriteZiKu = False Then
     Public Sub QueryRegistry(Optional ByVal TipError As Boolean = True)
         Try
             '得到本执行文件的路径
-            Dim str As String = Diagnostics.Process.GetCurrentProcess.MainModule.FileName
+            Dim exePath As String = Diagnostics.Process.GetCurrentProcess.MainModule.FileName
             Dim subkey As Microsoft.Win32.RegistryKey
             subkey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CloudStartiGMP6", True)
             '判断子项是否存在
@@ -2198,13 +2198,13 @@ L3:     If ReadWriteZiKu = False Then
                 subkey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CloudStartiGMP6\DefaultIcon", True)
                 ' A missing subkey sends control to L1, which rebuilds the whole key.
                 If subkey Is Nothing Then GoTo L1
-                If subkey.GetValue("") <> str Then
-                    subkey.SetValue("", str)
+                If subkey.GetValue("") <> exePath Then
+                    subkey.SetValue("", exePath)
                 End If
                 subkey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CloudStartiGMP6\shell\open\command", True)
                 If subkey Is Nothing Then GoTo L1
-                If subkey.GetValue("") <> """" & str & """ ""%1""" Then
-                    subkey.SetValue("", """" & str & """ ""%1""")
+                If subkey.GetValue("") <> """" & exePath & """ ""%1""" Then
+                    subkey.SetValue("", """" & exePath & """ ""%1""")
                 End If
             Else
 L1:             Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("CloudStartiGMP6\DefaultIcon")
@@ -2214,10 +2214,10 @@ L1:             Microsoft.Win32.Registry.ClassesRoot.CreateSubKey("CloudStartiGM
                 ' value.
                 Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CloudStartiGMP6", True).SetValue("URL Protocol", "")
 
-                Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CloudStartiGMP6\DefaultIcon", True).SetValue("", str)
+                Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CloudStartiGMP6\DefaultIcon", True).SetValue("", exePath)
                 Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CloudStartiGMP6\shell", True).SetValue("", "")
                 Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CloudStartiGMP6\shell\open", True).SetValue("", "")
-                Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CloudStartiGMP6\shell\open\command", True).SetValue("", """" & str & """ ""%1""")
+                Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CloudStartiGMP6\shell\open\command", True).SetValue("", """" & exePath & """ ""%1""")
             End If
 
             '赋值
