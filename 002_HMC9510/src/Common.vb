@@ -1395,7 +1395,6 @@ L3:     If ReadWriteZiKu = False Then
         Dim TxtData As String = ""
         Dim C As Short = 0
         Dim MyFlag As Boolean = False
-        Dim FStr(12) As String
         Dim Z As Byte
         Dim InitFlag As Boolean
         Dim aBuf() As Int32
@@ -1481,33 +1480,33 @@ L3:     If ReadWriteZiKu = False Then
     End Sub
 
     ''' <summary>
-    ''' An even Num takes the high byte of word InDataStart + Num \ 2, an odd Num the low byte.
-    ''' Example: Num = 3 gives the low byte of word +1.
+    ''' An even index takes the high byte of word InDataStart + index \ 2, an odd index the low byte.
+    ''' Example: index = 3 gives the low byte of word +1.
     ''' </summary>
-    Public Function ByteData(ByVal InDataStart As Mod_ComProtocol.HGM7200_Config_GSM, ByVal Num As Byte) As Byte
-        If Num Mod 2 = 0 Then
-            Return IndataConfig(InDataStart + Num \ 2) >> 8
+    Public Function ByteData(ByVal InDataStart As Mod_ComProtocol.HGM7200_Config_GSM, ByVal index As Byte) As Byte
+        If index Mod 2 = 0 Then
+            Return IndataConfig(InDataStart + index \ 2) >> 8
         Else
-            Return IndataConfig(InDataStart + Num \ 2) And 255
+            Return IndataConfig(InDataStart + index \ 2) And 255
         End If
     End Function
 
     ''' <summary>
-    ''' Opposite byte order to ByteData: an even Num takes the low byte.
+    ''' Opposite byte order to ByteData: an even index takes the low byte.
     ''' </summary>
-    Public Function ByteDataG(ByVal InDataStart As Mod_ComProtocol.HGM7200_Config_GSM, ByVal Num As Byte) As Byte
-        If Num Mod 2 = 0 Then
-            Return IndataConfig(InDataStart + Num \ 2) And 255
+    Public Function ByteDataG(ByVal InDataStart As Mod_ComProtocol.HGM7200_Config_GSM, ByVal index As Byte) As Byte
+        If index Mod 2 = 0 Then
+            Return IndataConfig(InDataStart + index \ 2) And 255
         Else
-            Return IndataConfig(InDataStart + Num \ 2) >> 8
+            Return IndataConfig(InDataStart + index \ 2) >> 8
         End If
     End Function
 
-    Public Function ByteDataN(ByVal InDataStart As Mod_ComProtocol.HGM7200_Config_Sensor, ByVal Num As Byte) As Byte
-        If Num Mod 2 = 0 Then
-            Return IndataConfig(InDataStart + Num \ 2) >> 8
+    Public Function ByteDataN(ByVal InDataStart As Mod_ComProtocol.HGM7200_Config_Sensor, ByVal index As Byte) As Byte
+        If index Mod 2 = 0 Then
+            Return IndataConfig(InDataStart + index \ 2) >> 8
         Else
-            Return IndataConfig(InDataStart + Num \ 2) And 255 '右8位
+            Return IndataConfig(InDataStart + index \ 2) And 255 '右8位
         End If
     End Function
     ''' <summary>
