@@ -846,78 +846,78 @@ L1:     If ReadWriteData = False Then
                 Case 0, Mod_ComProtocol.JianKongAddr, 1000
                     HGM7200_PY = 0
                 Case 1100
-                    HGM7200_PY = 26
+                    HGM7200_PY = HGM7200_PY1
                 Case 1200
-                    HGM7200_PY = 39
+                    HGM7200_PY = HGM7200_PY2
                 Case 1300
-                    HGM7200_PY = 86
+                    HGM7200_PY = HGM7200_PY3
                 Case 1400
-                    HGM7200_PY = 125
+                    HGM7200_PY = HGM7200_PY4
                 Case 1500
-                    HGM7200_PY = 144
+                    HGM7200_PY = HGM7200_PY5
                 Case 1600
-                    HGM7200_PY = 152
+                    HGM7200_PY = HGM7200_PY6
                 Case 1700
-                    HGM7200_PY = 162
+                    HGM7200_PY = HGM7200_PY7
                 Case 1900
-                    HGM7200_PY = 269
+                    HGM7200_PY = HGM7200_PY8
                 Case 2000
-                    HGM7200_PY = 287
+                    HGM7200_PY = HGM7200_PY9
                 Case 2500
-                    HGM7200_PY = 514
+                    HGM7200_PY = HGM7200_PY10
                 Case 3000
-                    HGM7200_PY = 709
+                    HGM7200_PY = HGM7200_PY11
                 Case 4000
-                    HGM7200_PY = 895
+                    HGM7200_PY = HGM7200_PY12
                 Case 4100
-                    HGM7200_PY = 905
+                    HGM7200_PY = HGM7200_PY13
                 Case 4200
-                    HGM7200_PY = 915
+                    HGM7200_PY = HGM7200_PY14
                 Case 1026
-                    HGM7200_PY = 925
+                    HGM7200_PY = HGM7200_PY15
                 ' The same register gets a different slot by model code. When RealTimeData(170) is
                 ' 9120, 1419 is read with 6 words and packed right after the 4300 block (991 + 104
                 ' = 1095). Other models put it at 952.
                 Case 1419, 1419
                     If RealTimeData(170) = 9120 Then
-                        HGM7200_PY = 1095
+                        HGM7200_PY = HGM7200_PY19
                     Else
-                        HGM7200_PY = 952
+                        HGM7200_PY = HGM7200_PY16
                     End If
                 Case 1610
-                    HGM7200_PY = 967
+                    HGM7200_PY = HGM7200_PY17
                 Case 4300
-                    HGM7200_PY = 991
+                    HGM7200_PY = HGM7200_PY18
                 Case 2227
-                    HGM7200_PY = 1101
+                    HGM7200_PY = HGM7200_PY20
                 Case 1634
-                    HGM7200_PY = 1191
+                    HGM7200_PY = HGM7200_PY21
                 Case 1918
-                    HGM7200_PY = 1216
+                    HGM7200_PY = HGM7200_PY22
                 Case 4600
-                    HGM7200_PY = 1280
+                    HGM7200_PY = HGM7200_PY23
                 Case 5000
-                    HGM7200_PY = 1361
+                    HGM7200_PY = HGM7200_PY24
                 Case 6000
-                    HGM7200_PY = 1603
+                    HGM7200_PY = HGM7200_PY25
                 Case 7000
-                    HGM7200_PY = 1637
+                    HGM7200_PY = HGM7200_PY26
                 Case 7438
-                    HGM7200_PY = 2075
+                    HGM7200_PY = HGM7200_PY27
                 Case 1113
-                    HGM7200_PY = 2513
+                    HGM7200_PY = HGM7200_PY28
                 Case 6800
-                    HGM7200_PY = 2518
+                    HGM7200_PY = HGM7200_PY29
                 ' The two models read blocks of different length here (360 and 346 words), so each
                 ' has its own slot: 2618 + 360 = 2978, and 2978 + 346 = 3324.
                 Case 32768
                     If RealTimeData(170) = 9530 Or RealTimeData(170) = 9540 Then
-                        HGM7200_PY = 2978   '虚拟上传
+                        HGM7200_PY = HGM7200_PY31   '虚拟上传
                     Else
-                        HGM7200_PY = 2618   '虚拟上传
+                        HGM7200_PY = HGM7200_PY30   '虚拟上传
                     End If
                 Case 3800
-                    HGM7200_PY = 3324
+                    HGM7200_PY = HGM7200_PY32
             End Select
         End If
     End Sub
