@@ -185,7 +185,7 @@ Module Common
     Public Function ReadModConfig() As Boolean
         ReadModConfig = False
         If OpenCom() = False Then Exit Function
-        If ReadWriteData(ModAddr, 3, 1000, 26, 0) = False Then Exit Function '共用配置寄存器
+        If ReadWriteData(ModAddr, RW_MultiReg, 1000, 26, 0) = False Then Exit Function '共用配置寄存器
         ' While ComCmd.WConfig is set, the bar uses a separate low scale and only some steps move
         ' it.
         If ComCmd.WConfig = False Then
@@ -194,38 +194,38 @@ Module Common
             FrmMain.ToolStripProgressBar1.Value = 1
         End If
 
-        If ReadWriteData(ModAddr, 3, 1100, 13, 0) = False Then Exit Function '扩展1
+        If ReadWriteData(ModAddr, RW_MultiReg, 1100, 13, 0) = False Then Exit Function '扩展1
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 15
         End If
 
         '-----------------------
         If RealTimeData(171) >= 88 Then '版本号大于等于9510K V3.3.8
-            If ReadWriteData(ModAddr, 3, 1200, 47, 0) = False Then Exit Function '扩展2
+            If ReadWriteData(ModAddr, RW_MultiReg, 1200, 47, 0) = False Then Exit Function '扩展2
         ElseIf RealTimeData(171) >= 87 Then '9510K V3.3.7
-            If ReadWriteData(ModAddr, 3, 1200, 45, 0) = False Then Exit Function '扩展2
+            If ReadWriteData(ModAddr, RW_MultiReg, 1200, 45, 0) = False Then Exit Function '扩展2
         Else
-            If ReadWriteData(ModAddr, 3, 1200, 40, 0) = False Then Exit Function '扩展2
+            If ReadWriteData(ModAddr, RW_MultiReg, 1200, 40, 0) = False Then Exit Function '扩展2
         End If
 
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 20
         End If
         '-----------------------
-        If ReadWriteData(ModAddr, 3, 1300, 39, 0) = False Then Exit Function '扩展2
+        If ReadWriteData(ModAddr, RW_MultiReg, 1300, 39, 0) = False Then Exit Function '扩展2
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 25
         Else
             FrmMain.ToolStripProgressBar1.Value = 2
         End If
-        If ReadWriteData(ModAddr, 3, 1400, 19, 0) = False Then Exit Function
+        If ReadWriteData(ModAddr, RW_MultiReg, 1400, 19, 0) = False Then Exit Function
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 30
         End If
         If RealTimeData(171) >= 88 Then '9510K V3.3.8
-            If ReadWriteData(ModAddr, 3, 1500, 8, 0) = False Then Exit Function
+            If ReadWriteData(ModAddr, RW_MultiReg, 1500, 8, 0) = False Then Exit Function
         Else
-            If ReadWriteData(ModAddr, 3, 1500, 7, 0) = False Then Exit Function
+            If ReadWriteData(ModAddr, RW_MultiReg, 1500, 7, 0) = False Then Exit Function
         End If
 
         If ComCmd.WConfig = False Then
@@ -233,22 +233,22 @@ Module Common
         Else
             FrmMain.ToolStripProgressBar1.Value = 3
         End If
-        If ReadWriteData(ModAddr, 3, 1600, 10, 0) = False Then Exit Function '发电机状态
+        If ReadWriteData(ModAddr, RW_MultiReg, 1600, 10, 0) = False Then Exit Function '发电机状态
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 40
         End If
-        If ReadWriteData(ModAddr, 3, 1700, 107, 0) = False Then Exit Function '模拟量
+        If ReadWriteData(ModAddr, RW_MultiReg, 1700, 107, 0) = False Then Exit Function '模拟量
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 50
         Else
             FrmMain.ToolStripProgressBar1.Value = 4
         End If
-        If ReadWriteData(ModAddr, 3, 1900, 18, 0) = False Then Exit Function '参数5
+        If ReadWriteData(ModAddr, RW_MultiReg, 1900, 18, 0) = False Then Exit Function '参数5
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 55
         End If
 
-        If ReadWriteData(ModAddr, 3, 2000, 227, 0) = False Then Exit Function '参数8
+        If ReadWriteData(ModAddr, RW_MultiReg, 2000, 227, 0) = False Then Exit Function '参数8
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 65
         Else
@@ -277,28 +277,28 @@ Module Common
         Else
             skipWords = 90
         End If
-        If ReadWriteData(ModAddr, 3, 2500, 195 - skipWords, 0) = False Then Exit Function '控制输出配置  
+        If ReadWriteData(ModAddr, RW_MultiReg, 2500, 195 - skipWords, 0) = False Then Exit Function '控制输出配置  
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 70
         Else
             FrmMain.ToolStripProgressBar1.Value = 6
         End If
-        If ReadWriteData(ModAddr, 3, 3000, 186, 0) = False Then Exit Function '控制输入配置 
+        If ReadWriteData(ModAddr, RW_MultiReg, 3000, 186, 0) = False Then Exit Function '控制输入配置 
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 75
         Else
             FrmMain.ToolStripProgressBar1.Value = 7
         End If
 
-        If ReadWriteData(ModAddr, 3, 4000, 10, 0) = False Then Exit Function '时段1
+        If ReadWriteData(ModAddr, RW_MultiReg, 4000, 10, 0) = False Then Exit Function '时段1
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 76
         End If
-        If ReadWriteData(ModAddr, 3, 4100, 10, 0) = False Then Exit Function '时段2
+        If ReadWriteData(ModAddr, RW_MultiReg, 4100, 10, 0) = False Then Exit Function '时段2
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 77
         End If
-        If ReadWriteData(ModAddr, 3, 4200, 10, 0) = False Then Exit Function '时段3
+        If ReadWriteData(ModAddr, RW_MultiReg, 4200, 10, 0) = False Then Exit Function '时段3
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 78
         Else
@@ -311,28 +311,28 @@ Module Common
 
 
             If RealTimeData(170) = "9560" And RealTimeData(171) >= 30 Then
-                If ReadWriteData(ModAddr, 3, 1026, 27, 0) = False Then Exit Function
+                If ReadWriteData(ModAddr, RW_MultiReg, 1026, 27, 0) = False Then Exit Function
             Else
-                If ReadWriteData(ModAddr, 3, 1026, 19, 0) = False Then Exit Function
+                If ReadWriteData(ModAddr, RW_MultiReg, 1026, 19, 0) = False Then Exit Function
             End If
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 80
             End If
 
-            If ReadWriteData(ModAddr, 3, 1419, 15, 0) = False Then Exit Function '能源显示
+            If ReadWriteData(ModAddr, RW_MultiReg, 1419, 15, 0) = False Then Exit Function '能源显示
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 81
             Else
                 FrmMain.ToolStripProgressBar1.Value = 9
             End If
 
-            If ReadWriteData(ModAddr, 3, 1610, 24, 0) = False Then Exit Function
+            If ReadWriteData(ModAddr, RW_MultiReg, 1610, 24, 0) = False Then Exit Function
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 82
             End If
 
 
-            If ReadWriteData(ModAddr, 3, 4300, 104, 0) = False Then Exit Function '智能扩展模块
+            If ReadWriteData(ModAddr, RW_MultiReg, 4300, 104, 0) = False Then Exit Function '智能扩展模块
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 84
             Else
@@ -342,34 +342,34 @@ Module Common
         End If
 
         If RealTimeData(170) = 9120 Then
-            If ReadWriteData(ModAddr, 3, 1419, 6, 0) = False Then Exit Function
+            If ReadWriteData(ModAddr, RW_MultiReg, 1419, 6, 0) = False Then Exit Function
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 96
             End If
 
-            If ReadWriteData(ModAddr, 3, 2227, 90, 0) = False Then Exit Function
+            If ReadWriteData(ModAddr, RW_MultiReg, 2227, 90, 0) = False Then Exit Function
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 99
             End If
 
         End If
         If RealTimeData(170) = 9311 Or RealTimeData(170) = 9321 Then
-            If ReadWriteData(ModAddr, 3, 1634, 25, 0) = False Then Exit Function
+            If ReadWriteData(ModAddr, RW_MultiReg, 1634, 25, 0) = False Then Exit Function
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 85
             Else
                 FrmMain.ToolStripProgressBar1.Value = 12
             End If
 
-            If ReadWriteData(ModAddr, 3, 1918, 64, 0) = False Then Exit Function
+            If ReadWriteData(ModAddr, RW_MultiReg, 1918, 64, 0) = False Then Exit Function
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 86
             End If
 
             If RealTimeData(171) >= 75 Then
-                If ReadWriteData(ModAddr, 3, 4600, 81, 0) = False Then Exit Function
+                If ReadWriteData(ModAddr, RW_MultiReg, 4600, 81, 0) = False Then Exit Function
             Else
-                If ReadWriteData(ModAddr, 3, 4600, 60, 0) = False Then Exit Function
+                If ReadWriteData(ModAddr, RW_MultiReg, 4600, 60, 0) = False Then Exit Function
             End If
 
             If ComCmd.WConfig = False Then
@@ -377,12 +377,12 @@ Module Common
             End If
 
             If RealTimeData(171) >= 13 Then
-                If ReadWriteData(ModAddr, 3, 5000, 242, 0) = False Then Exit Function
+                If ReadWriteData(ModAddr, RW_MultiReg, 5000, 242, 0) = False Then Exit Function
                 If ComCmd.WConfig = False Then
                     FrmMain.ToolStripProgressBar1.Value = 88
                 End If
 
-                If ReadWriteData(ModAddr, 3, 6000, 34, 0) = False Then Exit Function
+                If ReadWriteData(ModAddr, RW_MultiReg, 6000, 34, 0) = False Then Exit Function
                 If ComCmd.WConfig = False Then
                     FrmMain.ToolStripProgressBar1.Value = 89
                 End If
@@ -390,11 +390,11 @@ Module Common
             End If
 
             If RealTimeData(171) >= 13 Then
-                If ReadWriteData(ModAddr, 3, 7000, 438, 0) = False Then Exit Function '左
+                If ReadWriteData(ModAddr, RW_MultiReg, 7000, 438, 0) = False Then Exit Function '左
                 If ComCmd.WConfig = False Then
                     FrmMain.ToolStripProgressBar1.Value = 90
                 End If
-                If ReadWriteData(ModAddr, 3, 7438, 438, 0) = False Then Exit Function '右
+                If ReadWriteData(ModAddr, RW_MultiReg, 7438, 438, 0) = False Then Exit Function '右
                 If ComCmd.WConfig = False Then
                     FrmMain.ToolStripProgressBar1.Value = 91
                 Else
@@ -405,31 +405,31 @@ Module Common
 
         End If
         If RealTimeData(170) = 9560 And RealTimeData(171) >= 25 Then '9560C18以上版本
-            If ReadWriteData(ModAddr, 3, 1918, 64, 0) = False Then Exit Function
+            If ReadWriteData(ModAddr, RW_MultiReg, 1918, 64, 0) = False Then Exit Function
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 86
             End If
         End If
 
         If RealTimeData(170) = 9510 Or RealTimeData(170) = 9520 Or RealTimeData(170) = 9530 Or RealTimeData(170) = 9540 Then
-            If ReadWriteData(ModAddr, 3, 5000, 242, 0) = False Then Exit Function
+            If ReadWriteData(ModAddr, RW_MultiReg, 5000, 242, 0) = False Then Exit Function
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 93
             End If
         End If
         If RealTimeData(170) = 9510 Or RealTimeData(170) = 9520 Or RealTimeData(170) = 9530 Or RealTimeData(170) = 9540 Then
-            If ReadWriteData(ModAddr, 3, 6000, 34, 0) = False Then Exit Function
+            If ReadWriteData(ModAddr, RW_MultiReg, 6000, 34, 0) = False Then Exit Function
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 95
             End If
         End If
 
         If RealTimeData(170) = 9530 Or RealTimeData(170) = 9540 Then
-            If ReadWriteData(ModAddr, 3, 7000, 438, 0) = False Then Exit Function '左
+            If ReadWriteData(ModAddr, RW_MultiReg, 7000, 438, 0) = False Then Exit Function '左
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 96
             End If
-            If ReadWriteData(ModAddr, 3, 7438, 438, 0) = False Then Exit Function '右
+            If ReadWriteData(ModAddr, RW_MultiReg, 7438, 438, 0) = False Then Exit Function '右
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 98
             Else
@@ -439,19 +439,19 @@ Module Common
 
         If InitValue(0) = "HMC9510" Or InitValue(0) = "HGM9520" Or InitValue(0) = "HGM9530" Or InitValue(0) = "HGM9540" Then
             If RealTimeData(171) >= 75 Then
-                If ReadWriteData(ModAddr, 3, 1113, 5, 0) = False Then Exit Function
+                If ReadWriteData(ModAddr, RW_MultiReg, 1113, 5, 0) = False Then Exit Function
             ElseIf RealTimeData(171) >= 34 Then
                 '3301
-                If ReadWriteData(ModAddr, 3, 1113, 4, 0) = False Then Exit Function
+                If ReadWriteData(ModAddr, RW_MultiReg, 1113, 4, 0) = False Then Exit Function
             End If
         End If
         '20180817、
         If InitValue(0) = "HGM9310MPU(CAN)" Or InitValue(0) = "HGM9320MPU(CAN)" Then
             If RealTimeData(171) >= 73 Then
-                If ReadWriteData(ModAddr, 3, 1113, 5, 0) = False Then Exit Function
+                If ReadWriteData(ModAddr, RW_MultiReg, 1113, 5, 0) = False Then Exit Function
             ElseIf RealTimeData(171) >= 25 Then
                 '3301
-                If ReadWriteData(ModAddr, 3, 1113, 4, 0) = False Then Exit Function
+                If ReadWriteData(ModAddr, RW_MultiReg, 1113, 4, 0) = False Then Exit Function
             End If
         End If
 
@@ -467,7 +467,7 @@ Module Common
         End If
 
         If (RealTimeData(170) = 9311 Or RealTimeData(170) = 9321) AndAlso RealTimeData(171) >= 47 Then
-            If ReadWriteData(ModAddr, 3, 32768, 360, 0) = False Then Exit Function '虚拟上传
+            If ReadWriteData(ModAddr, RW_MultiReg, 32768, 360, 0) = False Then Exit Function '虚拟上传
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 97
             Else
@@ -476,14 +476,14 @@ Module Common
         End If
 
         If (RealTimeData(170) = 9530 Or RealTimeData(170) = 9540) AndAlso RealTimeData(171) >= 52 Then
-            If ReadWriteData(ModAddr, 3, 32768, 346, 0) = False Then Exit Function '虚拟上传
+            If ReadWriteData(ModAddr, RW_MultiReg, 32768, 346, 0) = False Then Exit Function '虚拟上传
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 97
             Else
                 FrmMain.ToolStripProgressBar1.Value = 15
             End If
         End If
-        If ReadWriteData(ModAddr, 3, 3800, 12, 0) = False Then Exit Function '快捷栏
+        If ReadWriteData(ModAddr, RW_MultiReg, 3800, 12, 0) = False Then Exit Function '快捷栏
         If ComCmd.WConfig = False Then
             FrmMain.ToolStripProgressBar1.Value = 98
         Else
