@@ -63,7 +63,7 @@ Module GSM
     Public Function ReadValueDes(ByVal bitint As Integer) As String       '创建动态包，查找位址
         Dim strd As String = ""
         Try
-            Dim Aa, Bb As Byte
+            Dim firstByte, secondByte As Byte
             Dim Tdata(18), Ddata(18) As Byte
             Dim ai As Byte = 0
             Dim z As Byte = 0
@@ -74,15 +74,15 @@ Module GSM
                 ' pair becomes one space in each output half, so wide characters come back as two
                 ' spaces.
                 Do Until ai >= 38
-                    Aa = Common.ByteData(Mod_ComProtocol.HGM7200_Config_GSM.Action20_GSMDes11_String, ai)          '分检第ai次字节  bit位的第一个字节
+                    firstByte = Common.ByteData(Mod_ComProtocol.HGM7200_Config_GSM.Action20_GSMDes11_String, ai)          '分检第ai次字节  bit位的第一个字节
                     ai = ai + 1
-                    If Aa >= &H80 Then '判断｛第二个字节为128以上，即Ucode码一个字的第二个字节不为0）是Ucode码
-                        Bb = Common.ByteData(Mod_ComProtocol.HGM7200_Config_GSM.Action20_GSMDes11_String, ai)
+                    If firstByte >= &H80 Then '判断｛第二个字节为128以上，即Ucode码一个字的第二个字节不为0）是Ucode码
+                        secondByte = Common.ByteData(Mod_ComProtocol.HGM7200_Config_GSM.Action20_GSMDes11_String, ai)
                         ai = ai + 1
-                        dataUcode = Aa
+                        dataUcode = firstByte
                         Tdata(z) = &H20
                         z = z + 1
-                        dataUcode = (dataUcode << &H8) + Common.Cint16(Bb)
+                        dataUcode = (dataUcode << &H8) + Common.Cint16(secondByte)
                         Ddata(i) = &H20
                         i = i + 1
 
@@ -90,12 +90,12 @@ Module GSM
                         ' Zero bytes are skipped. A byte at an odd offset goes to Tdata and one at
                         ' an even offset to Ddata. Output puts Tdata before Ddata, so bytes 0 and
                         ' 1 holding 'B' and 'A' read back as "AB".
-                        If Aa <> 0 Then
+                        If firstByte <> 0 Then
                             If ((ai Mod 2) = 0) Then
-                                Tdata(z) = Aa
+                                Tdata(z) = firstByte
                                 z = z + 1
                             Else
-                                Ddata(i) = Aa
+                                Ddata(i) = firstByte
                                 i = i + 1
                             End If
                         End If
@@ -111,13 +111,13 @@ Module GSM
                 Loop
             Else
                 While (ai < 38)
-                    Aa = Common.ByteDataG(Mod_ComProtocol.HGM7200_Config_GSM.Action20_GSMDes11_String, ai)
+                    firstByte = Common.ByteDataG(Mod_ComProtocol.HGM7200_Config_GSM.Action20_GSMDes11_String, ai)
                     ai = ai + 1
-                    Bb = Common.ByteDataG(Mod_ComProtocol.HGM7200_Config_GSM.Action20_GSMDes11_String, ai)
+                    secondByte = Common.ByteDataG(Mod_ComProtocol.HGM7200_Config_GSM.Action20_GSMDes11_String, ai)
                     ai = ai + 1
-                    dataUcode = Aa
-                    ' The second byte is the high half: Aa = &H41 and Bb = 0 give 'A'.
-                    dataUcode = Bb * &H100 + Common.Cint16(dataUcode)
+                    dataUcode = firstByte
+                    ' The second byte is the high half: firstByte = &H41 and secondByte = 0 give 'A'.
+                    dataUcode = secondByte * &H100 + Common.Cint16(dataUcode)
                     strd = strd & ChrW(dataUcode)
                 End While
             End If
