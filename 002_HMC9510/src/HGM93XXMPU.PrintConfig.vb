@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.IO.StringReader
 Imports System.Drawing.Printing
-Imports NorleNix.ModBusMaster
 
 Partial Public Class HGM93XXMPU
     Inherits Controller

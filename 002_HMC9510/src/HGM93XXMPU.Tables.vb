@@ -1,7 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports NorleNix.Resources.ResourcesManager
-Imports NorleNix.InformationCenter.InformationCenterManager
 
 Partial Public Class HGM93XXMPU
     Inherits Controller

@@ -1,7 +1,3 @@
-Imports NorleNix.Language.LanguageClass
-Imports NorleNix.Event.EventCenter
-Imports NorleNix.CommClass.FloatCommClass
-Imports NorleNix.CommClass.CommClass
 Partial Public Class HGM95XX
     Inherits Controller
 
