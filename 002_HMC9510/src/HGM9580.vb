@@ -323,9 +323,8 @@ Public Class HGM9580
     ''' preview.
     ''' </summary>
     Public Shared Sub PrintConfig()
-        Dim i, h, ii As Integer
+        Dim i, fileNum, ii As Integer
         Dim strLine As String
-        Dim tempstr As String = ""
         Dim tempString(500) As String
 
         i = 0
@@ -334,8 +333,8 @@ Public Class HGM9580
         Try
             ' FreeFile returns an unused file number. OpenMode.Output creates or truncates the
             ' temp file, so each call starts from an empty listing.
-            h = FreeFile()
-            FileOpen(h, Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm", OpenMode.Output)
+            fileNum = FreeFile()
+            FileOpen(fileNum, Application.StartupPath & "\PrintConfigHGM7XXXTemp.hgm", OpenMode.Output)
             ReadWriteFlag = False
             fr.Enabled = False
             fr.Enabled = True
@@ -734,16 +733,16 @@ nextoutput:
                 ' Only slot 500, the last of the 501, is written without a line break. Every
                 ' earlier line gets vbCrLf, so the file normally ends with one.
                 If i = tempString.GetUpperBound(0) Then
-                    Print(h, tempString(i))
+                    Print(fileNum, tempString(i))
                 Else
-                    Print(h, tempString(i) & vbCrLf)
+                    Print(fileNum, tempString(i) & vbCrLf)
                 End If
             Next i
 
             ' Closing flushes the listing to disk before pd_BeginPrint reads it back.
-            FileClose(h)
+            FileClose(fileNum)
         Catch ex As Exception
-            FileClose(h)
+            FileClose(fileNum)
             MsgBox(Common.Info(ParaSet.info_Text.打印发生错误))
             Return
         End Try
@@ -818,7 +817,7 @@ nextoutput:
         PageNum += 1
         If InitValue(1) = 0 Then
             ev.Graphics.DrawString("HGM9580模块配置清单", New Drawing.Font("Arial", 14), _
-                Brushes.Black, CSng(leftMargin), 10, New StringFormat())
+                Brushes.Black, leftMargin, 10, New StringFormat())
             ev.Graphics.DrawString("第" & PageNum & "页", New Drawing.Font("Arial", 10), _
                 Brushes.Black, ev.MarginBounds.Width - 100, 30, New StringFormat())
             While (count < CountLine)
@@ -828,7 +827,7 @@ nextoutput:
                     ' between the columns falls exactly on a line.
                     If count < CountLine / 2 Then
                         yPos = topMargin + (count * printFont.GetHeight(ev.Graphics))
-                        ev.Graphics.DrawString(Line, printFont, Brushes.Black, CSng(leftMargin), CSng(yPos), New StringFormat())
+                        ev.Graphics.DrawString(Line, printFont, Brushes.Black, leftMargin, yPos, New StringFormat())
                     Else
                         ' The right column sits 300 units to the right on every page except page
                         ' 2, where it moves to 400 (480 in the English branch). Page numbers count
@@ -836,10 +835,10 @@ nextoutput:
                         ' before drawing.
                         If PageNum = 2 Then
                             yPos = CSng(topMargin + ((count - (CountLine / 2)) * printFont.GetHeight(ev.Graphics)))
-                            ev.Graphics.DrawString(Line, printFont, Brushes.Black, CSng(leftMargin) + 400, CSng(yPos), New StringFormat())
+                            ev.Graphics.DrawString(Line, printFont, Brushes.Black, leftMargin + 400, yPos, New StringFormat())
                         Else
                             yPos = CSng(topMargin + ((count - (CountLine / 2)) * printFont.GetHeight(ev.Graphics)))
-                            ev.Graphics.DrawString(Line, printFont, Brushes.Black, CSng(leftMargin) + 300, CSng(yPos), New StringFormat())
+                            ev.Graphics.DrawString(Line, printFont, Brushes.Black, leftMargin + 300, yPos, New StringFormat())
                         End If
                     End If
                 Else
@@ -850,7 +849,7 @@ nextoutput:
 
         ElseIf InitValue(1) = 2 Then
             ev.Graphics.DrawString("HGM9580模塊配置清單", New Drawing.Font("Arial", 14), _
-                Brushes.Black, CSng(leftMargin), 10, New StringFormat())
+                Brushes.Black, leftMargin, 10, New StringFormat())
             ev.Graphics.DrawString("第" & PageNum & "頁", New Drawing.Font("Arial", 10), _
                 Brushes.Black, ev.MarginBounds.Width - 100, 30, New StringFormat())
             While (count < CountLine)
@@ -858,14 +857,14 @@ nextoutput:
                 If Not Line Is Nothing Then
                     If count < CountLine / 2 Then
                         yPos = topMargin + (count * printFont.GetHeight(ev.Graphics))
-                        ev.Graphics.DrawString(Line, printFont, Brushes.Black, CSng(leftMargin), CSng(yPos), New StringFormat())
+                        ev.Graphics.DrawString(Line, printFont, Brushes.Black, leftMargin, yPos, New StringFormat())
                     Else
                         If PageNum = 2 Then
                             yPos = CSng(topMargin + ((count - (CountLine / 2)) * printFont.GetHeight(ev.Graphics)))
-                            ev.Graphics.DrawString(Line, printFont, Brushes.Black, CSng(leftMargin) + 400, CSng(yPos), New StringFormat())
+                            ev.Graphics.DrawString(Line, printFont, Brushes.Black, leftMargin + 400, yPos, New StringFormat())
                         Else
                             yPos = CSng(topMargin + ((count - (CountLine / 2)) * printFont.GetHeight(ev.Graphics)))
-                            ev.Graphics.DrawString(Line, printFont, Brushes.Black, CSng(leftMargin) + 300, CSng(yPos), New StringFormat())
+                            ev.Graphics.DrawString(Line, printFont, Brushes.Black, leftMargin + 300, yPos, New StringFormat())
                         End If
                     End If
                 Else
@@ -875,7 +874,7 @@ nextoutput:
             End While
         Else
             ev.Graphics.DrawString("HGM9580 Configuration", New Drawing.Font("Arial", 14), _
-                Brushes.Black, CSng(leftMargin), 10, New StringFormat())
+                Brushes.Black, leftMargin, 10, New StringFormat())
             ev.Graphics.DrawString("Page " & PageNum, New Drawing.Font("Arial", 10), _
                 Brushes.Black, ev.MarginBounds.Width - 100, 30, New StringFormat())
             While (count < CountLine)
@@ -883,14 +882,14 @@ nextoutput:
                 If Not Line Is Nothing Then
                     If count < CountLine / 2 Then
                         yPos = topMargin + (count * printFont.GetHeight(ev.Graphics))
-                        ev.Graphics.DrawString(Line, printFont, Brushes.Black, CSng(leftMargin), CSng(yPos), New StringFormat())
+                        ev.Graphics.DrawString(Line, printFont, Brushes.Black, leftMargin, yPos, New StringFormat())
                     Else
                         If PageNum = 2 Then
                             yPos = CSng(topMargin + ((count - (CountLine / 2)) * printFont.GetHeight(ev.Graphics)))
-                            ev.Graphics.DrawString(Line, printFont, Brushes.Black, CSng(leftMargin) + 480, CSng(yPos), New StringFormat())
+                            ev.Graphics.DrawString(Line, printFont, Brushes.Black, leftMargin + 480, yPos, New StringFormat())
                         Else
                             yPos = CSng(topMargin + ((count - (CountLine / 2)) * printFont.GetHeight(ev.Graphics)))
-                            ev.Graphics.DrawString(Line, printFont, Brushes.Black, CSng(leftMargin) + 300, CSng(yPos), New StringFormat())
+                            ev.Graphics.DrawString(Line, printFont, Brushes.Black, leftMargin + 300, yPos, New StringFormat())
                         End If
                     End If
                 Else
