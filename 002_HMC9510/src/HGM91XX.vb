@@ -507,9 +507,9 @@ Public Class HGM91XX
         ' print with the error message and no preview appears.
         Dim tmpPrint(500) As String
         Dim strUserName As String
-        Dim ss As String
+        Dim functionLine As String
         i = 0
-        ss = ""
+        functionLine = ""
         Try
 
             ' Get the next file number.
@@ -1057,7 +1057,7 @@ Public Class HGM91XX
                 ' result is always 20 characters long: zero bytes become NUL characters rather
                 ' than ending the text. Chr maps codes above 127 through the system ANSI code
                 ' page.
-                strUserName = strUserName & Chr((IndataConfig(i) And &HFF)) & Chr((CUShort(IndataConfig(i) >> 8)))
+                strUserName = strUserName & Chr((IndataConfig(i) And &HFF)) & Chr((IndataConfig(i) >> 8))
             Next
             tmpPrint(kk) = GetName(164) & " = " & strUserName
 
@@ -1069,7 +1069,7 @@ Public Class HGM91XX
             strUserName = ""
             ' Same two-characters-per-word layout, over indices 175 to 184.
             For i = 175 To 184
-                strUserName = strUserName & Chr((IndataConfig(i) And &HFF)) & Chr((CUShort(IndataConfig(i) >> 8)))
+                strUserName = strUserName & Chr((IndataConfig(i) And &HFF)) & Chr((IndataConfig(i) >> 8))
             Next
             tmpPrint(kk) = GetName(175) & " = " & strUserName
 
@@ -1081,7 +1081,7 @@ Public Class HGM91XX
             strPhoneNum1 = ""
             ' Same two-characters-per-word layout, over indices 186 to 195.
             For i = 186 To 195
-                strPhoneNum1 = strPhoneNum1 & Chr((IndataConfig(i) And &HFF)) & Chr((CUShort(IndataConfig(i) >> 8)))
+                strPhoneNum1 = strPhoneNum1 & Chr((IndataConfig(i) And &HFF)) & Chr((IndataConfig(i) >> 8))
             Next
             tmpPrint(kk) = GetName(186) & " = " & strPhoneNum1
 
@@ -1094,7 +1094,7 @@ Public Class HGM91XX
             strPhoneNum2 = ""
             ' Same two-characters-per-word layout, over indices 197 to 206.
             For i = 197 To 206
-                strPhoneNum2 = strPhoneNum2 & Chr((IndataConfig(i) And &HFF)) & Chr((CUShort(IndataConfig(i) >> 8)))
+                strPhoneNum2 = strPhoneNum2 & Chr((IndataConfig(i) And &HFF)) & Chr((IndataConfig(i) >> 8))
             Next
             tmpPrint(kk) = GetName(197) & " = " & strPhoneNum2
 
@@ -1107,7 +1107,7 @@ Public Class HGM91XX
             strPhoneNum3 = ""
             ' Same two-characters-per-word layout, over indices 208 to 217.
             For i = 208 To 217
-                strPhoneNum3 = strPhoneNum3 & Chr((IndataConfig(i) And &HFF)) & Chr((CUShort(IndataConfig(i) >> 8)))
+                strPhoneNum3 = strPhoneNum3 & Chr((IndataConfig(i) And &HFF)) & Chr((IndataConfig(i) >> 8))
             Next
             tmpPrint(kk) = GetName(208) & " = " & strPhoneNum3
 
@@ -1490,8 +1490,8 @@ Public Class HGM91XX
 
             ' Each digital input owns a block of 15 consecutive indices: 514, 529, 544, 559, 574,
             ' 589 and 604 start the seven blocks. Only the first four indices of a block match a
-            ' Case, so the other eleven print nothing. The function text is parked in ss. Each of
-            ' the next three settings overwrites the copy at kk and parks ss again two slots
+            ' Case, so the other eleven print nothing. The function text is parked in functionLine. Each of
+            ' the next three settings overwrites the copy at kk and parks functionLine again two slots
             ' further on. The printed order per input is therefore active type, range, action,
             ' then function. Each input uses 7 slots of tmpPrint, and the skipped ones stay
             ' Nothing, so they are dropped from the file but still use up buffer capacity.
@@ -1505,21 +1505,21 @@ Public Class HGM91XX
                             ' The stored code indexes the list directly. A code past the end of
                             ' the list throws, and the outer Catch then abandons the whole
                             ' printout.
-                            ss = GetName(i) & "=" & ConfigControl.Input_C(IndataConfig(i))
+                            functionLine = GetName(i) & "=" & ConfigControl.Input_C(IndataConfig(i))
                         ElseIf InitValue(1) = 2 Then
 
-                            ss = GetName(i) & "=" & ConfigControl.Input_TW(IndataConfig(i))
+                            functionLine = GetName(i) & "=" & ConfigControl.Input_TW(IndataConfig(i))
                         Else
 
-                            ss = GetName(i) & "=" & ConfigControl.Input_E(IndataConfig(i))
+                            functionLine = GetName(i) & "=" & ConfigControl.Input_E(IndataConfig(i))
                         End If
 
-                        ' Two steps here: the first slot stays Nothing and the second gets ss,
+                        ' Two steps here: the first slot stays Nothing and the second gets functionLine,
                         ' which the next Case replaces with this input's active type.
                         kk = kk + 1
 
                         kk = kk + 1
-                        tmpPrint(kk) = ss
+                        tmpPrint(kk) = functionLine
 
                     Case 515, 530, 545, 560, 575, 590, 605
 
@@ -1529,7 +1529,7 @@ Public Class HGM91XX
                         kk = kk + 1
 
                         kk = kk + 1
-                        tmpPrint(kk) = ss
+                        tmpPrint(kk) = functionLine
 
                     Case 516, 531, 546, 561, 576, 591, 606
 
@@ -1537,7 +1537,7 @@ Public Class HGM91XX
                         kk = kk + 1
 
                         kk = kk + 1
-                        tmpPrint(kk) = ss
+                        tmpPrint(kk) = functionLine
 
                     Case 517, 532, 547, 562, 577, 592, 607
 
@@ -1546,7 +1546,7 @@ Public Class HGM91XX
                         tmpPrint(kk) = GetName(i) & " = " & CH_EN_TW(IndataConfig(i), ParaSet.Action_C, ParaSet.Action_E, ParaSet.Action_TW)
 
                         kk = kk + 1
-                        tmpPrint(kk) = ss
+                        tmpPrint(kk) = functionLine
 
                 End Select
 
@@ -1571,22 +1571,22 @@ Public Class HGM91XX
                         tmpPrint(kk) = GetName(i) & " = " & CH_EN_TW(IndataConfig(i), ParaSet.OutputAv_C, ParaSet.OutputAv_E, ParaSet.OutputAv_TW)
 
                         kk = kk + 1
-                        tmpPrint(kk) = ss
+                        tmpPrint(kk) = functionLine
                     Case 710, 712
 
                         If InitValue(1) = 0 Then
 
-                            ss = GetName(i) & "=" & ConfigControl.Output_C(IndataConfig(i))
+                            functionLine = GetName(i) & "=" & ConfigControl.Output_C(IndataConfig(i))
                         ElseIf InitValue(1) = 2 Then
 
-                            ss = GetName(i) & "=" & ConfigControl.Output_TW(IndataConfig(i))
+                            functionLine = GetName(i) & "=" & ConfigControl.Output_TW(IndataConfig(i))
                         Else
 
-                            ss = GetName(i) & "=" & ConfigControl.Output_E(IndataConfig(i))
+                            functionLine = GetName(i) & "=" & ConfigControl.Output_E(IndataConfig(i))
                         End If
 
                         ' The function replaces the text parked after the active type.
-                        tmpPrint(kk) = ss
+                        tmpPrint(kk) = functionLine
 
                         kk = kk + 1
 
@@ -1678,9 +1678,7 @@ Public Class HGM91XX
 
 
             Dim ii As Integer
-            Dim lb As Integer = 0
-            Dim ub As Integer = tmpPrint.GetUpperBound(0)
-            For ii = lb To ub
+            For ii = 0 To tmpPrint.GetUpperBound(0)
                 ' Slots never assigned are Nothing and are left out of the file entirely. This
                 ' covers slots passed over by double kk steps and slots whose Select Case matched
                 ' no value. An empty string is not Nothing and still writes a blank line.
