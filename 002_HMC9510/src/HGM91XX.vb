@@ -1754,23 +1754,23 @@ Public Class HGM91XX
     ''' <summary>
     ''' Only the value 1 counts as enabled; 0, 2 and anything larger all print the disabled text.
     ''' </summary>
-    Public Shared Function EnableLanguage(ByVal tmpShort As UShort) As String
+    Public Shared Function EnableLanguage(ByVal setting As UShort) As String
 
         If (InitValue(1) = 0) Then
 
-            If tmpShort = 1 Then
+            If setting = 1 Then
                 Return ("使能")
             Else
                 Return ("不使能")
             End If
         ElseIf (InitValue(1) = 2) Then
-            If tmpShort = 1 Then
+            If setting = 1 Then
                 Return ("使能")
             Else
                 Return ("不使能")
             End If
         Else
-            If tmpShort = 1 Then
+            If setting = 1 Then
                 Return ("Enable")
             Else
                 Return ("Disable")

@@ -1,25 +1,25 @@
 Partial Public Class HGM93XXMPU
     Inherits Controller
 
-    Public Shared Function EnableLanguage(ByVal tmpShort As UShort) As String
+    Public Shared Function EnableLanguage(ByVal setting As UShort) As String
 
         ' Define.InitValue(1) selects language: 0 Simplified Chinese, 2 Traditional Chinese, any
         ' other value English.
         If Define.InitValue(1) = 0 Then
             ' Only 1 means enabled; every other value reads as disabled.
-            If tmpShort = 1 Then
+            If setting = 1 Then
                 Return "使能"
             Else
                 Return "不使能"
             End If
         ElseIf Define.InitValue(1) = 2 Then
-            If tmpShort = 1 Then
+            If setting = 1 Then
                 Return "使能"
             Else
                 Return "不使能"
             End If
         Else
-            If tmpShort = 1 Then
+            If setting = 1 Then
                 Return "Enable"
             Else
                 Return "Disable"

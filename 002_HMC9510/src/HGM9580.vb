@@ -778,23 +778,23 @@ nextoutput:
     End Sub
 
     '7. 单片机使能/不使能设置
-    Public Shared Function EnableLanguage(ByVal tmpShort As UInt16) As String
+    Public Shared Function EnableLanguage(ByVal setting As UInt16) As String
         ' Only 1 means enabled; 0 and every other value print as disabled. Simplified and
         ' traditional Chinese return the same two words, which are written alike in both scripts.
         If InitValue(1) = 0 Then
-            If tmpShort = 1 Then
+            If setting = 1 Then
                 Return "使能"
             Else
                 Return "不使能"
             End If
         ElseIf InitValue(1) = 2 Then
-            If tmpShort = 1 Then
+            If setting = 1 Then
                 Return "使能"
             Else
                 Return "不使能"
             End If
         Else
-            If tmpShort = 1 Then
+            If setting = 1 Then
                 Return "Enable"
             Else
                 Return "Disable"
