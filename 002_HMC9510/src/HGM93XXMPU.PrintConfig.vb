@@ -13,9 +13,9 @@ Partial Public Class HGM93XXMPU
     ''' </summary>
     Public Shared Sub PrintConfig()
         Dim file As Integer
-        ' aLine is the register index in the loops. It doubles as the GetName index, so label and
+        ' register is the IndataConfig index in the loops. It doubles as the GetName index, so label and
         ' value always come from the same position.
-        Dim aLine As Integer = 0
+        Dim register As Integer = 0
         Dim i As Integer
         ' sd(500) has 501 slots, indexes 0 to 500. Each step advances i before storing, so adding
         ' settings past index 500 throws IndexOutOfRangeException. The Catch below handles it: it
@@ -126,9 +126,9 @@ Partial Public Class HGM93XXMPU
             End If
             ' Registers 26 to 38 inclusive give 13 lines, written with "=" and no spaces around
             ' it.
-            For aLine = 26 To 38
+            For register = 26 To 38
                 i = i + 1
-                sd(i) = GetName(aLine) + "=" + CStr(IndataConfig(aLine))
+                sd(i) = GetName(register) + "=" + CStr(IndataConfig(register))
             Next
             i = i + 1
             If InitValue(1) = 0 Then
@@ -359,9 +359,9 @@ Partial Public Class HGM93XXMPU
 
             ' Registers 125 to 128 each get their own slot in this loop. i is left on the slot for
             ' 128.
-            For aLine = 125 To 128
+            For register = 125 To 128
                 i = i + 1
-                sd(i) = GetName(aLine) + "=" + CStr(IndataConfig(aLine))
+                sd(i) = GetName(register) + "=" + CStr(IndataConfig(register))
             Next
             sd(i) = GetName(128) + " = " + EnableLanguage(IndataConfig(128))
             i = i + 1
@@ -522,12 +522,12 @@ Partial Public Class HGM93XXMPU
             i = i + 1
             ' txt must be reset before each run, because each loop appends to it.
             txt = ""
-            For aLine = 164 To 173
+            For register = 164 To 173
                 ' Each register packs two characters, low byte first, so registers 164 to 173 give
                 ' 20 characters. For example, &H4241 gives "A" and then "B". A zero byte still
                 ' adds a NUL character instead of ending the text. Chr maps bytes 128 to 255
                 ' through the system ANSI code page.
-                txt = txt + Chr(IndataConfig(aLine) And 255) + Chr(IndataConfig(aLine) >> 8 And 255)
+                txt = txt + Chr(IndataConfig(register) And 255) + Chr(IndataConfig(register) >> 8 And 255)
             Next
             ' The name comes from the first register of the 10-register run; the remaining nine
             ' have no line of their own.
@@ -536,8 +536,8 @@ Partial Public Class HGM93XXMPU
             sd(i) = GetName(174) + " = " + EnableLanguage(IndataConfig(174))
             i = i + 1
             txt = ""
-            For aLine = 175 To 184
-                txt = txt + Chr(IndataConfig(aLine) And 255) + Chr(IndataConfig(aLine) >> 8 And 255)
+            For register = 175 To 184
+                txt = txt + Chr(IndataConfig(register) And 255) + Chr(IndataConfig(register) >> 8 And 255)
             Next
             ' Registers 175 to 184 decode the same way as above, two characters per register with
             ' the low byte first.
@@ -546,8 +546,8 @@ Partial Public Class HGM93XXMPU
             sd(i) = GetName(185) + " = " + EnableLanguage(IndataConfig(185))
             i = i + 1
             txt = ""
-            For aLine = 186 To 195
-                txt = txt + Chr(IndataConfig(aLine) And 255) + Chr(IndataConfig(aLine) >> 8 And 255)
+            For register = 186 To 195
+                txt = txt + Chr(IndataConfig(register) And 255) + Chr(IndataConfig(register) >> 8 And 255)
             Next
             ' Registers 186 to 195 decode the same way, giving 20 characters.
             sd(i) = GetName(186) + " = " + txt
@@ -555,8 +555,8 @@ Partial Public Class HGM93XXMPU
             sd(i) = GetName(196) + " = " + EnableLanguage(IndataConfig(196))
             i = i + 1
             txt = ""
-            For aLine = 197 To 206
-                txt = txt + Chr(IndataConfig(aLine) And 255) + Chr(IndataConfig(aLine) >> 8 And 255)
+            For register = 197 To 206
+                txt = txt + Chr(IndataConfig(register) And 255) + Chr(IndataConfig(register) >> 8 And 255)
             Next
             ' Registers 197 to 206 decode the same way, giving 20 characters.
             sd(i) = GetName(197) + " = " + txt
@@ -564,8 +564,8 @@ Partial Public Class HGM93XXMPU
             sd(i) = GetName(207) + " = " + EnableLanguage(IndataConfig(207))
             i = i + 1
             txt = ""
-            For aLine = 208 To 217
-                txt = txt + Chr(IndataConfig(aLine) And 255) + Chr(IndataConfig(aLine) >> 8 And 255)
+            For register = 208 To 217
+                txt = txt + Chr(IndataConfig(register) And 255) + Chr(IndataConfig(register) >> 8 And 255)
             Next
             ' Registers 208 to 217 decode the same way, giving 20 characters.
             sd(i) = GetName(208) + " = " + txt
@@ -845,25 +845,25 @@ Partial Public Class HGM93XXMPU
             ' Input settings sit in blocks of 15 registers starting at 514, 529, 544 and so on.
             ' Only the first registers of each block are printed. The block at 604 prints just its
             ' first two, and every other index hits Continue For without touching sd.
-            For aLine = 514 To 633
-                Select Case aLine
+            For register = 514 To 633
+                Select Case register
                     Case 514, 529, 544, 559, 574, 589, 604
                         If InitValue(1) = 0 Then
                             ' The register value is used directly as an array index. A value
                             ' outside the array's bounds throws, which aborts the whole printout
                             ' through the outer Catch.
-                            OutStr = GetName(aLine) + "=" + ConfigControl.Input_C(IndataConfig(aLine))
+                            OutStr = GetName(register) + "=" + ConfigControl.Input_C(IndataConfig(register))
                         ElseIf InitValue(1) = 2 Then
-                            OutStr = GetName(aLine) + "=" + ConfigControl.Input_TW(IndataConfig(aLine))
+                            OutStr = GetName(register) + "=" + ConfigControl.Input_TW(IndataConfig(register))
                         Else
-                            OutStr = GetName(aLine) + "=" + ConfigControl.Input_E(IndataConfig(aLine))
+                            OutStr = GetName(register) + "=" + ConfigControl.Input_E(IndataConfig(register))
                         End If
                     Case 515, 530, 545, 560, 575, 590, 605
-                        OutStr = GetName(aLine) + " = " + CH_EN_TW(IndataConfig(aLine), ParaSet.InputAv_C, ParaSet.InputAv_E, ParaSet.InputAv_TW)
+                        OutStr = GetName(register) + " = " + CH_EN_TW(IndataConfig(register), ParaSet.InputAv_C, ParaSet.InputAv_E, ParaSet.InputAv_TW)
                     Case 516, 531, 546, 561, 576, 591
-                        OutStr = GetName(aLine) + " = " + CH_EN_TW(IndataConfig(aLine), ParaSet.InputRanage_C, ParaSet.InputRanage_E, ParaSet.InputRanage_TW)
+                        OutStr = GetName(register) + " = " + CH_EN_TW(IndataConfig(register), ParaSet.InputRanage_C, ParaSet.InputRanage_E, ParaSet.InputRanage_TW)
                     Case 517, 532, 547, 562, 577, 592
-                        OutStr = GetName(aLine) + " = " + CH_EN_TW(IndataConfig(aLine), ParaSet.Action_C, ParaSet.Action_E, ParaSet.Action_TW)
+                        OutStr = GetName(register) + " = " + CH_EN_TW(IndataConfig(register), ParaSet.Action_C, ParaSet.Action_E, ParaSet.Action_TW)
                     Case 518, 519, 520, 521, 522, 523, 524, 525, 526, 527, 528, 533, 534, 535, 536, 537, 538, 539, 540, 541, 542, 543, 548, 549, 550, 551, 552, 553, 554, 555, 556, 557, 558, 563, 564, 565, 566, 567, 568, 569, 570, 571, 572, 573, 578, 579, 580, 581, 582, 583, 584, 585, 586, 587, 588, 593, 594, 595, 596, 597, 598, 599, 600, 601, 602, 603
                         Continue For
                     Case Else
@@ -890,19 +890,19 @@ Partial Public Class HGM93XXMPU
             ' Only 709 to 720 produce lines, in pairs: the odd index goes through the OutputAv
             ' tables and the even index is looked up in the Output arrays. That gives six outputs.
             ' Every other index in the range is skipped.
-            For aLine = 709 To 794
-                Select Case aLine
+            For register = 709 To 794
+                Select Case register
                     Case 709, 711, 713, 715, 717, 719
-                        OutStr = GetName(aLine) + " = " + CH_EN_TW(IndataConfig(aLine), ParaSet.OutputAv_C, ParaSet.OutputAv_E, ParaSet.OutputAv_TW)
+                        OutStr = GetName(register) + " = " + CH_EN_TW(IndataConfig(register), ParaSet.OutputAv_C, ParaSet.OutputAv_E, ParaSet.OutputAv_TW)
                     Case 710, 712, 714, 716, 718, 720
                         If InitValue(1) = 0 Then
                             ' As with the inputs, the stored value indexes the array directly. An
                             ' out-of-range value aborts the printout.
-                            OutStr = GetName(aLine) + "=" + ConfigControl.Output_C(IndataConfig(aLine))
+                            OutStr = GetName(register) + "=" + ConfigControl.Output_C(IndataConfig(register))
                         ElseIf InitValue(1) = 2 Then
-                            OutStr = GetName(aLine) + "=" + ConfigControl.Output_TW(IndataConfig(aLine))
+                            OutStr = GetName(register) + "=" + ConfigControl.Output_TW(IndataConfig(register))
                         Else
-                            OutStr = GetName(aLine) + "=" + ConfigControl.Output_E(IndataConfig(aLine))
+                            OutStr = GetName(register) + "=" + ConfigControl.Output_E(IndataConfig(register))
                         End If
                     Case Else
                         Continue For
