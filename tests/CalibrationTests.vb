@@ -1,7 +1,7 @@
 Imports HMC9510
 
 ''' <summary>
-''' Jobs 8-9: the calibration page and the expansion-module pages list what the device holds; a
+''' The calibration page and the expansion-module pages list what the device holds; a
 ''' changed calibration word, and only that word, is written with the password.
 ''' </summary>
 Public Class CalibrationTests

@@ -1,7 +1,7 @@
 Imports HMC9510
 
 ''' <summary>
-''' Jobs 4-6: Read configuration, the Generator current page, Write with the password, Cancel.
+''' Read configuration, the Generator current page, Write with the password, Cancel.
 ''' </summary>
 Public Class ConfigTests
     <Fact>

@@ -1,7 +1,7 @@
 Imports HMC9510
 
 ''' <summary>
-''' Job 7: the event log page reads the device's events and clears them with the password.
+''' The event log page reads the device's events and clears them with the password.
 ''' </summary>
 Public Class EventTests
     Private Shared Function Grid() As DataGridView

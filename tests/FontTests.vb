@@ -1,6 +1,6 @@
 Imports HMC9510
 
-''' <summary>Device font (job 10) and language strings (job 11), over the USB stand-in.</summary>
+''' <summary>Device font and language strings, over the USB stand-in.</summary>
 Public Class FontTests
     Private Const Ch As String = "龘"
     ''' <summary>Six new characters: CheckZK compares only the last five glyphs then.</summary>

@@ -1,6 +1,6 @@
 Imports HMC9510
 
-''' <summary>PLC page (job 12), picture write (job 13) and remote control (job 14).</summary>
+''' <summary>PLC page, picture write and remote control.</summary>
 Public Class PlcTests
     Private Shared ReadOnly Property Main As FrmMain
         Get
