@@ -3,7 +3,7 @@ Public Partial Class Frm_GensCurrent
     ''' Toggling Enabled syncs with the shared table. With Define.ReadWriteFlag set, the controls
     ''' reload from Define.IndataConfig; otherwise the current control values are stored there.
     ''' </summary>
-    Private Sub Frm_LoadSync_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
+    Private Sub Frm_GensCurrent_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
         If Define.ReadWriteFlag = True Then
             ReadValue()
         Else
@@ -11,12 +11,12 @@ Public Partial Class Frm_GensCurrent
         End If
     End Sub
 
-    Private Sub Frm_LoadSync_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Frm_GensCurrent_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Closing also stores the values, so edits made since the last Enabled toggle are kept.
         WriteValue()
     End Sub
 
-    Private Sub Frm_LoadSync_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_GensCurrent_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' On HGM9560 only the CT ratio and the bus CT settings stay visible, and the ratio range
         ' grows to 5–12000.
         If (Define.InitValue(0) = "HGM9560") Then
@@ -186,11 +186,11 @@ Public Partial Class Frm_GensCurrent
         Define.IndataConfig(960) = MyControl6.CTrackValue
     End Sub
     Private Sub MultiNumericUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged, NumericUpDown2.ValueChanged, NumericUpDown4.ValueChanged, NumericUpDown5.ValueChanged
-        Dim obj As NumericUpDown = CType(sender, NumericUpDown)
+        Dim box As NumericUpDown = CType(sender, NumericUpDown)
         ' Each box pushes into its slider, and the slider's handler pushes back. The loop stops
         ' because the second assignment leaves the value unchanged and raises no further
         ' ValueChanged.
-        Select Case obj.Name
+        Select Case box.Name
             Case "NumericUpDown1"
                 TrackBar1.Value = Convert.ToInt32(NumericUpDown1.Value)
             Case "NumericUpDown2"
