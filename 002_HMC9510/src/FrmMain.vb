@@ -35,8 +35,8 @@ Public Class FrmMain
         fr = Me
         ' Under Mono, saving CloudSet alone writes the settings never assigned as empty values.
         If Not My.Settings.CloudSet Then SaveConfig() : QueryRegistry(False)
-        For Each a As String In My.Application.CommandLineArgs
-            OpenLink(a)
+        For Each arg As String In My.Application.CommandLineArgs
+            OpenLink(arg)
         Next
     End Sub
 
@@ -44,9 +44,9 @@ Public Class FrmMain
     ''' Link argument: "CloudStartiGMP6:" and a device ID selects Cloud, and an IPv4 address selects
     ''' TCP/IP/ID; then connects. Other arguments are ignored.
     ''' </summary>
-    Friend Sub OpenLink(ByVal a As String)
-        If Not a.StartsWith("CloudStartiGMP6:", StringComparison.OrdinalIgnoreCase) Then Exit Sub
-        Dim id As String = a.Substring(16).Trim("/"c)
+    Friend Sub OpenLink(ByVal arg As String)
+        If Not arg.StartsWith("CloudStartiGMP6:", StringComparison.OrdinalIgnoreCase) Then Exit Sub
+        Dim id As String = arg.Substring(16).Trim("/"c)
         If Net.IPAddress.TryParse(id, Nothing) AndAlso id.Split("."c).Length = 4 Then
             CmbPort.Text = "TCP/IP/ID"
             NorleNix.Common.MainIP = id
@@ -152,8 +152,8 @@ Public Class FrmMain
     ''' <summary>
     ''' In Cloud mode a request first asks the cloud for the permission.
     ''' </summary>
-    Private Function Allowed(ByVal q As _QXLX) As Boolean
-        Return InitValue(2) <> "Cloud" OrElse PDQX(q)
+    Private Function Allowed(ByVal permission As _QXLX) As Boolean
+        Return InitValue(2) <> "Cloud" OrElse PDQX(permission)
     End Function
 
     Private Sub MnuRead_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MnuRead.Click
@@ -180,13 +180,13 @@ Public Class FrmMain
     ''' leftmost in the high bit; a dark pixel is a set bit.
     ''' </summary>
     Private Sub MnuWritePicture_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MnuWritePicture.Click
-        Dim d As New OpenFileDialog
-        If d.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Dim b As New Bitmap(Image.FromFile(d.FileName), 480, 272)
+        Dim dlg As New OpenFileDialog
+        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim bmp As New Bitmap(Image.FromFile(dlg.FileName), 480, 272)
         Array.Clear(PicData, 0, PicData.Length)
         For y As Integer = 0 To 271
             For x As Integer = 0 To 479
-                If b.GetPixel(x, y).GetBrightness() < 0.5 Then PicData(y, x \ 8) = PicData(y, x \ 8) Or (128 >> (x Mod 8))
+                If bmp.GetPixel(x, y).GetBrightness() < 0.5 Then PicData(y, x \ 8) = PicData(y, x \ 8) Or (128 >> (x Mod 8))
             Next
         Next
         If Allowed(_QXLX.写配置) Then
