@@ -7,9 +7,9 @@ Public Class Frm_Calibrate_AIN24
     Inherits ValuePage
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim n As Integer = ShowValues(DataGridView1, 0, "AIN24_RValue", AIN24_RValue)
-        n = ShowValues(DataGridView1, n, "AIN24_RXishu", AIN24_RXishu, 10000)
-        ShowValues(DataGridView1, n, "AIN24_15_19", AIN24_15_19, AIN24_15_19_Addr)
+        Dim row As Integer = ShowValues(DataGridView1, 0, "AIN24_RValue", AIN24_RValue)
+        row = ShowValues(DataGridView1, row, "AIN24_RXishu", AIN24_RXishu, 10000)
+        ShowValues(DataGridView1, row, "AIN24_15_19", AIN24_15_19, AIN24_15_19_Addr)
     End Sub
 
     Private Sub BtnWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnWrite.Click

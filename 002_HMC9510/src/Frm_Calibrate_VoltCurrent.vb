@@ -8,9 +8,9 @@ Public Class Frm_Calibrate_VoltCurrent
     Friend WithEvents RadioButton2 As New RadioButton With {.AutoSize = True}
 
     Public Sub New()
-        Dim p As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
-        p.Controls.AddRange({RadioButton1, RadioButton2})
-        Controls.Add(p)
+        Dim panel As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
+        panel.Controls.AddRange({RadioButton1, RadioButton2})
+        Controls.Add(panel)
         ClientSize = New Size(420, 520)
     End Sub
 

@@ -39,11 +39,11 @@ Public Class Frm_PLC
 
     Private Sub WriteValue()
         ' Held as ValueType, not Object, so that SetValue changes this box and not a copy of it.
-        Dim o As ValueType = Config_string
+        Dim boxed As ValueType = Config_string
         For i As Integer = 1 To 20
-            Field(i).SetValue(o, TxtFunc(i - 1).Text)
+            Field(i).SetValue(boxed, TxtFunc(i - 1).Text)
         Next
-        Config_string = CType(o, _Config_string)
+        Config_string = CType(boxed, _Config_string)
     End Sub
 
     Private Sub BtnWrite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnWrite.Click
