@@ -398,19 +398,19 @@ Public Class Common
     End Sub
 
     ''' <summary>
-    ''' Waits num milliseconds without freezing the window. One millisecond is 10000 ticks, so
-    ''' num=500 waits until 5,000,000 ticks have passed. With num of zero or less it returns after
+    ''' Waits ms milliseconds without freezing the window. One millisecond is 10000 ticks, so
+    ''' ms=500 waits until 5,000,000 ticks have passed. With ms of zero or less it returns after
     ''' one pass.
     ''' </summary>
-    Public Shared Sub DelayTime(ByVal num As Int64)
-        Dim CurentTime As DateTime = DateTime.Now
+    Public Shared Sub DelayTime(ByVal ms As Int64)
+        Dim StartTime As DateTime = DateTime.Now
         Dim timenow As DateTime
         Do
             ' DoEvents lets other event handlers run during the wait, including ones that can
             ' start another wait or change shared flags.
             Application.DoEvents()
             timenow = DateTime.Now
-        Loop Until timenow.Ticks - CurentTime.Ticks >= num * 10000
+        Loop Until timenow.Ticks - StartTime.Ticks >= ms * 10000
     End Sub
 
     ''' <summary>
