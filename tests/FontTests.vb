@@ -60,7 +60,7 @@ Public Class FontTests
                        Assert.True(WriteLabel(Six))
                        Assert.Contains(HMC9510.Common.Info(ParaSet.info_Text.模块配置写入完成), Ui.Messages)
                        Assert.Equal(6, Standin.Dev.Holding(20001))
-                       Assert.Equal(Six.Select(Function(c) CInt(AscW(c))), Standin.Dev.Holding.Skip(20004).Take(6).Select(Function(v) CInt(v)))
+                       Assert.Equal(Six.Select(Function(c) AscW(c)), Standin.Dev.Holding.Skip(20004).Take(6).Select(Function(v) CInt(v)))
                        Assert.Equal(Glyphs(Six), FlashAt(Mod_ComProtocol.HGM9500_Chinese_Addr, 6 * 72))
 
                        Ui.Messages.Clear()
