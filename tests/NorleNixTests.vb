@@ -26,11 +26,11 @@ Public Class NorleNixTests
             Assert.True(SpinWait.SpinUntil(Function() c.Connected, 5000))
             Dim old = Ask(c, s, 8000, 2, 3)
             Assert.Equal(New Byte() {0, 0, 0, 6, 1, 3, &H1F, &H40, 0, 2}, old.Skip(2))
-            Dim q = Ask(c, s, 8000, 2, 3)
+            Dim req = Ask(c, s, 8000, 2, 3)
             Answer(s, old, 3, 4, 9, 9, 9, 9)
             Thread.Sleep(300)
             Assert.False(c.ReadSuccess)
-            Answer(s, q, 3, 4, &H25, &H26, 0, 88)
+            Answer(s, req, 3, 4, &H25, &H26, 0, 88)
             Assert.True(SpinWait.SpinUntil(Function() c.ReadSuccess, 5000))
             Assert.Equal(New Byte() {&H25, &H26, 0, 88}, c.ReadData)
         End Using
@@ -60,15 +60,15 @@ Public Class NorleNixTests
 
     Private Shared Function Ask(c As ModbusTCP, s As NetworkStream, a As UInt16, n As UInt16, fn As Byte) As Byte()
         c.WriteAsyncData(a, n, fn, Nothing)
-        Dim q(11) As Byte, k = 0
+        Dim req(11) As Byte, k = 0
         While k < 12
-            k += s.Read(q, k, 12 - k)
+            k += s.Read(req, k, 12 - k)
         End While
-        Return q
+        Return req
     End Function
 
-    Private Shared Sub Answer(s As NetworkStream, q As Byte(), ParamArray pdu As Byte())
-        Dim r = New Byte() {q(0), q(1), 0, 0, 0, pdu.Length + 1, q(6)}.Concat(pdu).ToArray()
+    Private Shared Sub Answer(s As NetworkStream, req As Byte(), ParamArray pdu As Byte())
+        Dim r = New Byte() {req(0), req(1), 0, 0, 0, pdu.Length + 1, req(6)}.Concat(pdu).ToArray()
         s.Write(r, 0, r.Length)
     End Sub
 
