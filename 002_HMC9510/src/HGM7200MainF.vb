@@ -1,5 +1,3 @@
-Imports System.IO
-
 Module HGM7200MainF
 
     ''' <summary>

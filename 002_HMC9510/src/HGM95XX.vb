@@ -1,12 +1,3 @@
-Imports System.Windows.Forms
-Imports NorleNix.My.Resources
-Imports System.Drawing.Printing
-Imports System.IO.Ports
-
-Imports System
-Imports Microsoft.VisualBasic.FileIO.FileSystem
-Imports Microsoft.VisualBasic
-
 Partial Public Class HGM95XX
     Inherits Controller
 #Region "Variable Define"
