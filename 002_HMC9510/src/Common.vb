@@ -456,14 +456,14 @@ Module Common
         End If
 
         If (RealTimeData(170) = 9311 Or RealTimeData(170) = 9321) AndAlso RealTimeData(171) >= 41 Then
-            If ReadWriteData(ModAddr, 3, 6800, 100, 0) = False Then Exit Function '读密码
+            If ReadWriteData(ModAddr, RW_MultiReg, 6800, 100, 0) = False Then Exit Function '读密码
             If ComCmd.WConfig = False Then
                 FrmMain.ToolStripProgressBar1.Value = 91
             End If
         End If
 
         If (RealTimeData(170) = 9510 Or RealTimeData(170) = 9520 Or RealTimeData(170) = 9530 Or RealTimeData(170) = 9540) AndAlso RealTimeData(171) >= 44 Then
-            If ReadWriteData(ModAddr, 3, 6800, 100, 0) = False Then Exit Function '读密码
+            If ReadWriteData(ModAddr, RW_MultiReg, 6800, 100, 0) = False Then Exit Function '读密码
         End If
 
         If (RealTimeData(170) = 9311 Or RealTimeData(170) = 9321) AndAlso RealTimeData(171) >= 47 Then
